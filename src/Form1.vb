@@ -1,0 +1,361 @@
+Imports DevComponents.DotNetBar
+Imports System.IO.Ports
+Partial Public Class Form1
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents DataGridViewX1 As DevComponents.DotNetBar.Controls.DataGridViewX
+    Friend WithEvents txtSendMsg As System.Windows.Forms.TextBox
+    Friend WithEvents txtReceiMsg As System.Windows.Forms.TextBox
+    Friend WithEvents txtResult As System.Windows.Forms.TextBox
+    Friend WithEvents DataGridViewX2 As DevComponents.DotNetBar.Controls.DataGridViewX
+    Friend WithEvents DataGridViewX3 As DevComponents.DotNetBar.Controls.DataGridViewX
+    Friend WithEvents DataGridViewX4 As DevComponents.DotNetBar.Controls.DataGridViewX
+    Friend WithEvents Timer1 As System.Windows.Forms.Timer
+    Friend WithEvents LabelX5 As DevComponents.DotNetBar.LabelX
+    Friend WithEvents LabelX9 As DevComponents.DotNetBar.LabelX
+    Friend WithEvents LabelX12 As DevComponents.DotNetBar.LabelX
+    Friend WithEvents LabelX13 As DevComponents.DotNetBar.LabelX
+    Friend WithEvents LabelX14 As DevComponents.DotNetBar.LabelX
+    Friend WithEvents LabelX7 As DevComponents.DotNetBar.LabelX
+    Friend WithEvents LabelX15 As DevComponents.DotNetBar.LabelX
+    Friend WithEvents LabelX20 As DevComponents.DotNetBar.LabelX
+    Private LabelItem1 As Object
+
+    Public seriale As String
+    Dim serialPort As System.IO.Ports.SerialPort
+
+    Private Sub Tabella_Stato()
+        Dim cnt As Integer
+        DataGridViewX2.Rows.Clear()
+        cnt = 0
+
+
+        ' Rows 0 to 16 match registers 0001 to 0017 shown in column 0.
+        For cnt = 0 To 16
+            Dim dr As New DataGridViewRow()
+            DataGridViewX2.Rows.Add(dr)
+        Next
+        DataGridViewX2.Rows(0).Cells(1).Value = "Release Firmware"
+        DataGridViewX2.Rows(1).Cells(1).Value = "Serial Number"
+        DataGridViewX2.Rows(2).Cells(1).Value = "Serial Number"
+        DataGridViewX2.Rows(3).Cells(1).Value = "Serial Number"
+        DataGridViewX2.Rows(4).Cells(1).Value = "Serial Number"
+        DataGridViewX2.Rows(5).Cells(1).Value = "Serial Number"
+        DataGridViewX2.Rows(6).Cells(1).Value = "Serial Number"
+        DataGridViewX2.Rows(7).Cells(1).Value = "Serial Number"
+        DataGridViewX2.Rows(8).Cells(1).Value = "Serial Number"
+        DataGridViewX2.Rows(9).Cells(1).Value = "Allarmi"
+        DataGridViewX2.Rows(10).Cells(1).Value = "Stato"
+        DataGridViewX2.Rows(11).Cells(1).Value = "Temp. Sonda Misc."
+        DataGridViewX2.Rows(12).Cells(1).Value = "Temp. Sonda esterna"
+        DataGridViewX2.Rows(13).Cells(1).Value = "T. Setpoint funz. climatica"
+        DataGridViewX2.Rows(14).Cells(1).Value = "Stato ingresso TA"
+        DataGridViewX2.Rows(15).Cells(1).Value = "Stato pompa"
+        DataGridViewX2.Rows(16).Cells(1).Value = "T. Setpoint ing. analogico"
+        DataGridViewX2.Rows(0).Cells(0).Value = "0001"
+        DataGridViewX2.Rows(1).Cells(0).Value = "0002"
+        DataGridViewX2.Rows(2).Cells(0).Value = "0003"
+        DataGridViewX2.Rows(3).Cells(0).Value = "0004"
+        DataGridViewX2.Rows(4).Cells(0).Value = "0005"
+        DataGridViewX2.Rows(5).Cells(0).Value = "0006"
+        DataGridViewX2.Rows(6).Cells(0).Value = "0007"
+        DataGridViewX2.Rows(7).Cells(0).Value = "0008"
+        DataGridViewX2.Rows(8).Cells(0).Value = "0009"
+        DataGridViewX2.Rows(9).Cells(0).Value = "0010"
+        DataGridViewX2.Rows(10).Cells(0).Value = "0011"
+        DataGridViewX2.Rows(11).Cells(0).Value = "0012"
+        DataGridViewX2.Rows(12).Cells(0).Value = "0013"
+        DataGridViewX2.Rows(13).Cells(0).Value = "0014"
+        DataGridViewX2.Rows(14).Cells(0).Value = "0015"
+        DataGridViewX2.Rows(15).Cells(0).Value = "0016"
+        DataGridViewX2.Rows(16).Cells(0).Value = "0017"
+
+        ' The serial-number rows 1 to 8 are hidden but still filled, so row indexes keep matching
+        ' register order.
+        For cnt = 1 To 8
+            DataGridViewX2.Rows(cnt).Visible = False
+        Next
+
+    End Sub
+    Private Sub Tabella_Parametri()
+        Dim cnt As Integer
+        DataGridViewX1.Rows.Clear()
+        cnt = 0
+
+        For cnt = 0 To 10
+            Dim dr As New DataGridViewRow()
+            DataGridViewX1.Rows.Add(dr)
+            ' Column 0 holds the register number 1000 + row index, so the row index is the offset
+            ' from 1000.
+            DataGridViewX1.Rows(cnt).Cells(0).Value = 1000 + cnt
+        Next
+        DataGridViewX1.Rows(0).Cells(1).Value = "Setpoint T. mandata"
+        DataGridViewX1.Rows(1).Cells(1).Value = "Tempo campionamento"
+        DataGridViewX1.Rows(2).Cells(1).Value = "Tipo funzionamento"
+        DataGridViewX1.Rows(3).Cells(1).Value = "Attivazione setpoint analogico"
+        DataGridViewX1.Rows(4).Cells(1).Value = "Coeff. angolare climatica"
+        DataGridViewX1.Rows(5).Cells(1).Value = "Costante temp. climatica"
+        DataGridViewX1.Rows(6).Cells(1).Value = "Temperatura min climatica"
+        DataGridViewX1.Rows(7).Cells(1).Value = "Temperatura max climatica"
+        DataGridViewX1.Rows(8).Cells(1).Value = "Temp. inf. ingresso analogico"
+        DataGridViewX1.Rows(9).Cells(1).Value = "Temp. sup. ingresso analogico"
+        DataGridViewX1.Rows(10).Cells(1).Value = "Modbus address"
+        ' Row 3 is hidden rather than removed so rows 4 to 10 keep their register numbers 1004 to
+        ' 1010.
+        DataGridViewX1.Rows(3).Visible = False
+    End Sub
+
+    Private Sub Tabella_Fabbrica()
+        Dim cnt As Integer
+        DataGridViewX3.Rows.Clear()
+        cnt = 0
+        For cnt = 0 To 5
+            Dim dr As New DataGridViewRow()
+            DataGridViewX3.Rows.Add(dr)
+            ' Factory registers start at 2000, and the row index is the offset.
+            DataGridViewX3.Rows(cnt).Cells(0).Value = 2000 + cnt
+        Next
+        DataGridViewX3.Rows(0).Cells(1).Value = "Abilita modifiche fabbrica"
+        DataGridViewX3.Rows(1).Cells(1).Value = "Kp"
+        DataGridViewX3.Rows(2).Cells(1).Value = "Kd"
+        DataGridViewX3.Rows(3).Cells(1).Value = "Ki"
+        DataGridViewX3.Rows(4).Cells(1).Value = "F1"
+        DataGridViewX3.Rows(5).Cells(1).Value = "F2"
+    End Sub
+
+    Private Sub Tabella_ctrl()
+        Dim cnt As Integer
+
+        DataGridViewX4.Rows.Clear()
+        cnt = 0
+
+        For cnt = 0 To 4
+
+            Dim dr As New DataGridViewRow()
+            DataGridViewX4.Rows.Add(dr)
+            ' Command registers start at 3000, and the row index is the offset.
+            DataGridViewX4.Rows(cnt).Cells(0).Value = 3000 + cnt
+        Next
+        DataGridViewX4.Rows(0).Cells(1).Value = "Forzatura Caldo"
+        DataGridViewX4.Rows(1).Cells(1).Value = "Forzatura Freddo"
+        DataGridViewX4.Rows(2).Cells(1).Value = "Comando TA"
+        DataGridViewX4.Rows(3).Cells(1).Value = "Comando Pompa"
+        DataGridViewX4.Rows(4).Cells(1).Value = "Comando Remoto"
+
+    End Sub
+
+    '==========================
+    Private Sub Carica_Tab_Stato()
+
+
+        '''''''''''''''
+        Try
+
+            ' A new port is opened on every call and closed at Chiudi. The settings must be 19200
+            ' baud, 8 data bits, no parity and one stop bit, the same as the device.
+            serialPort = New System.IO.Ports.SerialPort(My.Settings.seriale, 19200, Parity.None, 8, StopBits.One)
+
+            serialPort.Open()
+
+        Catch ex As Exception
+            Timer1.Enabled = False
+            MessageBox.Show(Me, ex.Message, "Error", MessageBoxButtons.OK, MessageBoxIcon.Error)
+
+            impostazioni.Show()
+
+            Me.Hide()
+
+            ' Every failure path jumps to Chiudi, so the port is always closed before the sub
+            ' returns.
+            GoTo Chiudi
+        End Try
+
+        Dim slaveId As Byte = My.Settings.indirizzo
+        Dim functionId As Byte = 3
+        ' Offset 0 is register 40001 in Modbus numbering.
+        Dim startAddress As UInt16 = 0 '40001-40001
+        Dim numOfPoints As Integer = 32
+        Dim writeBytes() As Byte = ReadHolingRegisters(slaveId, functionId, startAddress, numOfPoints)
+
+
+        txtSendMsg.Text = DisplayValue(writeBytes)
+
+        serialPort.Write(writeBytes, 0, writeBytes.Length)
+        ' The reply is read after a fixed 100 ms wait. At 19200 baud a full 69-byte reply (3
+        ' header bytes, 64 data bytes, 2 CRC bytes) takes about 36 ms. Any part that arrives after
+        ' the wait is not read.
+        System.Threading.Thread.Sleep(100)
+        ' Five bytes or fewer counts as no reply and goes to the "Device not found" branch.
+        If serialPort.BytesToRead > 5 Then
+            ' VB array bounds are inclusive, so packets is one byte longer than BytesToRead. For
+            ' 69 bytes it holds 70, and the last one stays 0.
+            Dim packets(serialPort.BytesToRead) As Byte
+
+            serialPort.Read(packets, 0, packets.Length)
+
+            txtReceiMsg.Text = DisplayValue(packets)
+
+            '//Get value from addr 40001 - 40002 (Real Value byte 0 to 9)
+            Dim valueBytes(packets.Length - 5) As Byte
+            ' Skips slave id, function code and byte count. valueBytes holds packets.Length - 4
+            ' bytes, so 70 gives 66.
+            Array.Copy(packets, 3, valueBytes, 0, valueBytes.Length)
+
+            Dim values() As UInt16 = DataType.Word.ToArray(valueBytes)
+
+            txtResult.Text = String.Empty
+            Dim cnt_ As Integer = 0
+            Dim i As Integer = 0
+            For Each value As UInt16 In values
+
+
+                txtResult.Text += String.Format("{0}/", value)
+                ' Only words at even positions (0, 2, 4...) are stored. i counts only those words
+                ' and is the row index, so it must stay within rows 0 to 16 built by
+                ' Tabella_Stato.
+                If cnt_ Mod 2 = 0 Then
+                    Dim txt As String = String.Format("{0}" & vbCrLf, value)
+
+                    If i = 0 Then
+                        ' On i = 0 this reads the row-0 cell as it was left by the previous call.
+                        ' This pass writes row 0 only in the final Else further down.
+                        If DataGridViewX2.Rows(0).Cells(2).Value = "4354" Then
+
+                            LabelX15.Text = "Versione Firmware: 101d"
+                        ElseIf DataGridViewX2.Rows(0).Cells(2).Value = "258" Then
+
+                            ' A firmware word of 258 ends the session here, before any other row
+                            ' is written.
+                            serialPort.Close()
+                            Timer1.Enabled = False
+                            MsgBox("Attenzione! Stai utilizzando il software LegioTool per connetterti ad una tipologia di valvola miscelatrice errata. Per maggiori informazioni chiama il numero 000/000000 o consulta il sito www.produttore.example", MsgBoxStyle.Critical)
+                            Me.Hide()
+                            impostazioni.Show()
+                            GoTo Chiudi
+
+                        End If
+                    End If
+
+
+                    ' Codes 6, 14 and 22 all show MANUALE. Any unlisted code is shown as the raw
+                    ' number.
+                    If i = 10 Then
+                        Select Case value
+                            Case CUShort("7")
+                                DataGridViewX2.Rows(i).Cells(2).Value = "PROGRAMMAZIONE"
+                            Case CUShort("1")
+                                DataGridViewX2.Rows(i).Cells(2).Value = "OFF"
+                            Case CUShort("2")
+                                DataGridViewX2.Rows(i).Cells(2).Value = "PUNTO FISSO"
+                            Case CUShort("9")
+                                DataGridViewX2.Rows(i).Cells(2).Value = "PROGR. AVANZATA"
+                            Case CUShort("14")
+                                DataGridViewX2.Rows(i).Cells(2).Value = "MANUALE"
+                            Case CUShort("22")
+                                DataGridViewX2.Rows(i).Cells(2).Value = "MANUALE"
+                            Case CUShort("6")
+                                DataGridViewX2.Rows(i).Cells(2).Value = "MANUALE"
+                            Case CUShort("10")
+                                DataGridViewX2.Rows(i).Cells(2).Value = "FUNZ. CLIMATICA"
+                            Case CUShort("18")
+                                DataGridViewX2.Rows(i).Cells(2).Value = "SETPOINT ANALOGICO"
+                            Case Else
+                                DataGridViewX2.Rows(i).Cells(2).Value = value
+                        End Select
+                        LabelX5.Text = DataGridViewX2.Rows(i).Cells(2).Value
+                    ElseIf i = 9 Then
+                        Select Case value
+                            Case CUShort("1")
+                                DataGridViewX2.Rows(i).Cells(2).Value = "AL1"
+                            Case CUShort("4")
+                                DataGridViewX2.Rows(i).Cells(2).Value = "AL2"
+                            Case CUShort("0")
+                                DataGridViewX2.Rows(i).Cells(2).Value = "NESSUNO"
+                            Case Else
+                                DataGridViewX2.Rows(i).Cells(2).Value = value
+                        End Select
+                    ElseIf i = 11 Or i = 12 Or i = 13 Or i = 16 Then
+                        ' Values of 60000 and above are treated as negative two's-complement
+                        ' tenths. For example, 250 gives 25.0 and 65486 gives -(65536 - 65486) /
+                        ' 10 = -5.0.
+                        If value < 60000 Then
+                            DataGridViewX2.Rows(i).Cells(2).Value = value / 10
+                        Else
+                            DataGridViewX2.Rows(i).Cells(2).Value = (-(65536 - value)) / 10
+                        End If
+                    ElseIf i = 14 Or i = 15 Then
+                        If value = 1 Then
+                            DataGridViewX2.Rows(i).Cells(2).Value = "ON"
+
+                        ElseIf value = 0 Then
+                            DataGridViewX2.Rows(i).Cells(2).Value = "OFF"
+
+                        Else
+                            DataGridViewX2.Rows(i).Cells(2).Value = value
+                        End If
+                    Else
+                        DataGridViewX2.Rows(i).Cells(2).Value = value
+                    End If
+
+                    i = i + 1
+                End If
+                cnt_ = cnt_ + 1
+
+
+            Next
+
+        Else
+
+            LabelItem1.Text = ""
+            LabelItem1.Text = "Errore di COMUNICAZIONE"
+            Timer1.Enabled = False
+            MsgBox("Device not found", MsgBoxStyle.Critical, "Comication Error")
+            impostazioni.Show()
+            Me.Hide()
+            GoTo Chiudi
+
+
+        End If
+
+        ' These labels take what this pass has just written into rows 11, 12 and 15.
+        LabelX7.Text = DataGridViewX2.Rows(11).Cells(2).Value & " °C"
+        LabelX13.Text = DataGridViewX2.Rows(12).Cells(2).Value & " °C"
+
+        LabelX12.Text = DataGridViewX2.Rows(15).Cells(2).Value
+
+        ' LabelX20 is checked before LabelX14: the analog setpoint wins over the climatic one. If
+        ' neither label is visible, the fixed setpoint from the parameter table is shown.
+        If LabelX20.Visible = True Then
+            LabelX9.Text = DataGridViewX2.Rows(16).Cells(2).Value & " °C"
+
+        ElseIf LabelX14.Visible = True Then
+
+            LabelX9.Text = DataGridViewX2.Rows(13).Cells(2).Value & " °C"
+
+        Else
+            ' Uses whatever value is already in DataGridViewX1 row 0, column 2. This sub does not
+            ' read it from the device.
+            LabelX9.Text = DataGridViewX1.Rows(0).Cells(2).Value & " °C"
+
+        End If
+
+
+        impostazioni.Hide()
+
+        If Parametri.Visible = True Then
+
+            For Each row As DataGridViewRow In DataGridViewX2.Rows
+
+                ' Copies by row index, so StatoDgv must have at least the 17 rows of
+                ' DataGridViewX2.
+                Parametri.StatoDgv.Rows(row.Index).Cells(2).Value = row.Cells(2).Value
+            Next
+
+        End If
+
+Chiudi:
+        serialPort.Close()
+
+    End Sub
+
+End Class

@@ -1,0 +1,417 @@
+Imports DevComponents.Instrumentation
+Imports System.Timers
+
+
+
+
+Imports System.Windows.Forms.DataVisualization
+Imports System.Windows.Forms.DataVisualization.Charting
+
+
+Partial Public Class Programmazione
+    Inherits System.Windows.Forms.Form
+
+    ''' <summary>
+    ''' Holds the climate-curve series. It is replaced on every call to impostagrafico, so a
+    ''' reference kept from before a redraw no longer belongs to the chart.
+    ''' </summary>
+    Public seriet As Series
+
+    Friend WithEvents GroupBox3 As System.Windows.Forms.GroupBox
+    Friend WithEvents GroupBox2 As System.Windows.Forms.GroupBox
+    Friend WithEvents GroupBox1 As System.Windows.Forms.GroupBox
+    Friend WithEvents RadioButton3 As System.Windows.Forms.RadioButton
+    Friend WithEvents RadioButton2 As System.Windows.Forms.RadioButton
+    Friend WithEvents RadioButton1 As System.Windows.Forms.RadioButton
+    Friend WithEvents PictureBox3 As System.Windows.Forms.PictureBox
+    Friend WithEvents PictureBox2 As System.Windows.Forms.PictureBox
+
+    Private Sub RadioButton1_Click(sender As System.Object, e As System.EventArgs) Handles RadioButton1.Click
+        ' TryCast gives Nothing when an item is not a GaugeText, and the ForeColor assignments
+        ' below then throw.
+        Dim Text1 As GaugeText = TryCast(GaugeControl1.GaugeItems.Item("Text1"), GaugeText)
+        Dim Text2 As GaugeText = TryCast(GaugeControl1.GaugeItems.Item("Text2"), GaugeText)
+        Dim Text3 As GaugeText = TryCast(GaugeControl1.GaugeItems.Item("Text3"), GaugeText)
+
+        Dim strWriteval As String
+        ' A stored address outside 0–255 makes this conversion throw before anything is sent.
+        Dim slaveAdress As Byte = CType(My.Settings.indirizzo, Byte)
+        ' Modbus function 16 (&H10) writes multiple holding registers; here it writes a single
+        ' register.
+        Dim FunctionCode As Byte = &H10
+
+        If RadioButton1.Checked Then
+
+
+            CType(GaugeControl1.LinearScales.Item("Scale1"), GaugeScale).Pointers.Item("Marker").Value = 0
+            LabelX1.Visible = True
+            LabelX2.Visible = False
+            LabelX3.Visible = False
+            Text1.ForeColor = Color.Red
+            Text2.ForeColor = Color.Black
+            Text3.ForeColor = Color.Black
+
+            OPENSTARGATE()
+
+            ' The string is converted to register address 1002 when this line runs. The mode is
+            ' stored there as 0, 1 or 2, matching the gauge marker value.
+            Dim startAddress As UInt16 = "1002"
+            strWriteval = CType(0, String)
+            Dim Data1 As UInt16() = {CType(strWriteval, UInt16)}
+            Dim ByteDataValue As Byte() = DataType.Word.ToByteArray(Data1)
+            ' The frame is built and written between OPENSTARGATE and CLOSESTARGATE. If the write
+            ' throws, the marker and labels above have already changed but the group boxes and
+            ' chart below keep the previous mode.
+            Dim data() As Byte = WriteHolingRegisters(slaveAdress, FunctionCode, startAddress, ByteDataValue)
+            serialPort.Write(data, 0, data.Length)
+            CLOSESTARGATE()
+            GroupBox1.Visible = True
+            GroupBox2.Visible = False
+            GroupBox3.Visible = False
+            Grafico.Visible = False
+        End If
+
+    End Sub
+
+    Private Sub RadioButton2_Click(sender As System.Object, e As System.EventArgs) Handles RadioButton2.Click
+
+        Dim Text1 As GaugeText = TryCast(GaugeControl1.GaugeItems.Item("Text1"), GaugeText)
+        Dim Text2 As GaugeText = TryCast(GaugeControl1.GaugeItems.Item("Text2"), GaugeText)
+        Dim Text3 As GaugeText = TryCast(GaugeControl1.GaugeItems.Item("Text3"), GaugeText)
+
+
+        Dim strWriteval As String
+        Dim slaveAdress As Byte = CType(My.Settings.indirizzo, Byte)
+        Dim FunctionCode As Byte = &H10
+
+        If RadioButton2.Checked Then
+
+            CType(GaugeControl1.LinearScales.Item("Scale1"), GaugeScale).Pointers.Item("Marker").Value = 1
+
+            Text2.ForeColor = Color.Red
+            Text1.ForeColor = Color.Black
+            Text3.ForeColor = Color.Black
+
+            OPENSTARGATE()
+
+            Dim startAddress As UInt16 = "1002"
+            strWriteval = CType(1, String)
+            Dim Data1 As UInt16() = {CType(strWriteval, UInt16)}
+            Dim ByteDataValue As Byte() = DataType.Word.ToByteArray(Data1)
+            Dim data() As Byte = WriteHolingRegisters(slaveAdress, FunctionCode, startAddress, ByteDataValue)
+            serialPort.Write(data, 0, data.Length)
+            CLOSESTARGATE()
+            GroupBox1.Visible = False
+            GroupBox2.Visible = True
+            GroupBox3.Visible = False
+
+            LabelX1.Visible = False
+            LabelX2.Visible = True
+            LabelX3.Visible = False
+
+            Grafico.Visible = True
+            ' Puts the chart 10 pixels to the right of this form, top-aligned; a form at X = 100
+            ' and 600 wide puts it at X = 710.
+            Grafico.Location = New Point(Location.X + Me.Width + 10, Location.Y)
+            impostagrafico(Convert.ToDouble(TextBox10.Text), Convert.ToDouble(TextBox9.Text), Convert.ToDouble(TextBox8.Text), Convert.ToDouble(TextBox7.Text))
+
+        End If
+
+    End Sub
+
+    Private Sub RadioButton3_Click(sender As System.Object, e As System.EventArgs) Handles RadioButton3.Click
+
+        Dim Text1 As GaugeText = TryCast(GaugeControl1.GaugeItems.Item("Text1"), GaugeText)
+        Dim Text2 As GaugeText = TryCast(GaugeControl1.GaugeItems.Item("Text2"), GaugeText)
+        Dim Text3 As GaugeText = TryCast(GaugeControl1.GaugeItems.Item("Text3"), GaugeText)
+
+        Dim strWriteval As String
+        Dim slaveAdress As Byte = CType(My.Settings.indirizzo, Byte)
+        Dim FunctionCode As Byte = &H10
+
+        If RadioButton3.Checked Then
+
+            CType(GaugeControl1.LinearScales.Item("Scale1"), GaugeScale).Pointers.Item("Marker").Value = 2
+
+            Text3.ForeColor = Color.Red
+            Text1.ForeColor = Color.Black
+            Text2.ForeColor = Color.Black
+
+
+            OPENSTARGATE()
+
+            Dim startAddress As UInt16 = "1002"
+            strWriteval = CType(2, String)
+            Dim Data1 As UInt16() = {CType(strWriteval, UInt16)}
+            Dim ByteDataValue As Byte() = DataType.Word.ToByteArray(Data1)
+            Dim data() As Byte = WriteHolingRegisters(slaveAdress, FunctionCode, startAddress, ByteDataValue)
+            serialPort.Write(data, 0, data.Length)
+            CLOSESTARGATE()
+            GroupBox1.Visible = False
+            GroupBox2.Visible = False
+            GroupBox3.Visible = True
+            LabelX1.Visible = False
+            LabelX2.Visible = False
+            LabelX3.Visible = True
+            Grafico.Visible = False
+
+        End If
+
+    End Sub
+
+    '------------------------------ PROCEDURA IMPOSTAZIONE DEL GRAFICO --------------------------'
+    Private Sub impostagrafico(c1 As Double, c2 As Double, c3 As Double, c4 As Double)
+
+        ' Receives the index returned by AddXY, used to set the tooltip on the point just added.
+        Dim valy As Integer
+        Dim valy2 As Double
+        Dim c As Integer
+        ' Clearing and re-adding leaves exactly one series, so Series(0) below is seriet and each
+        ' redraw replaces the previous curve.
+        Grafico.Chart1.Series.Clear()
+
+        seriet = Grafico.Chart1.Series.Add("temperatura")
+
+        Grafico.Chart1.Titles("Title1").Text = "Curva climatica riscaldamento"
+        seriet.Color = Color.Black
+
+        Grafico.Chart1.Titles("Title1").Font = New Font("Tahoma", 10, FontStyle.Bold)
+        ' With indexed X values the points are spaced by insertion order rather than by X, so the
+        ' axis reads 20 on the left down to -20 on the right.
+        Grafico.Chart1.Series(0).IsXValueIndexed = True
+        seriet.BorderWidth = 2
+        seriet.MarkerSize = 8
+        seriet.MarkerStyle = MarkerStyle.Diamond
+        seriet.LabelForeColor = Color.White
+        seriet.BackGradientStyle = GradientStyle.TopBottom
+        seriet.BorderColor = Color.Azure
+        seriet.BackSecondaryColor = Color.CornflowerBlue
+        seriet.ChartType = SeriesChartType.Line
+        seriet.SmartLabelStyle.Enabled = True
+        seriet.SmartLabelStyle.AllowOutsidePlotArea = LabelOutsidePlotAreaStyle.Yes
+        seriet.SmartLabelStyle.IsMarkerOverlappingAllowed = False
+        seriet.SmartLabelStyle.MovingDirection = LabelAlignmentStyles.Right
+
+
+
+        ' Outdoor temperature runs from 20 down to -20 °C in 1-degree steps, giving 41 points; the
+        ' flow temperature is -(c × c1) + c2, held between c3 and c4. Example: c1 = 1.5, c2 = 30,
+        ' c3 = 20, c4 = 60 gives 20 at c = 20 (raw 0), 45 at c = -10 and 60 at c = -20.
+        For c = 20 To -20 Step -1
+            valy2 = -(c * c1) + c2
+            ' The lower limit is tested first, so if c3 is greater than c4 every value below c3
+            ' ends up at c3 and only values above c3 are capped at c4.
+            If valy2 < c3 Then
+                valy2 = c3
+            ElseIf valy2 > c4 Then
+                valy2 = c4
+            End If
+            valy = seriet.Points.AddXY(c, valy2)
+            ' #VALX and #VALY are chart keywords replaced with the point's outdoor and flow
+            ' temperatures, shown to two decimals.
+            seriet.Points(valy).ToolTip = ("T. esterna: [ #VALX{F2} ] °C\nT. mandata: [ #VALY{F2} ] °C")
+        Next
+
+
+    End Sub
+
+    Private Sub TextBox10_TextChanged(sender As System.Object, e As System.EventArgs) Handles TextBox10.TextChanged
+        If TextBox10.Text <> "" And TextBox9.Text <> "" And TextBox8.Text <> "" And TextBox7.Text <> "" Then
+            impostagrafico(Convert.ToDouble(TextBox10.Text), Convert.ToDouble(TextBox9.Text), Convert.ToDouble(TextBox8.Text), Convert.ToDouble(TextBox7.Text))
+        End If
+
+    End Sub
+
+    Private Sub TextBox9_TextChanged(sender As System.Object, e As System.EventArgs) Handles TextBox9.TextChanged
+        If TextBox10.Text <> "" And TextBox9.Text <> "" And TextBox8.Text <> "" And TextBox7.Text <> "" Then
+            impostagrafico(Convert.ToDouble(TextBox10.Text), Convert.ToDouble(TextBox9.Text), Convert.ToDouble(TextBox8.Text), Convert.ToDouble(TextBox7.Text))
+        End If
+
+    End Sub
+
+    Private Sub TextBox8_TextChanged(sender As System.Object, e As System.EventArgs) Handles TextBox8.TextChanged
+        If TextBox10.Text <> "" And TextBox9.Text <> "" And TextBox8.Text <> "" And TextBox7.Text <> "" Then
+            impostagrafico(Convert.ToDouble(TextBox10.Text), Convert.ToDouble(TextBox9.Text), Convert.ToDouble(TextBox8.Text), Convert.ToDouble(TextBox7.Text))
+        End If
+
+
+    End Sub
+
+    Private Sub TextBox7_TextChanged(sender As System.Object, e As System.EventArgs) Handles TextBox7.TextChanged
+        If TextBox10.Text <> "" And TextBox9.Text <> "" And TextBox8.Text <> "" And TextBox7.Text <> "" Then
+            impostagrafico(Convert.ToDouble(TextBox10.Text), Convert.ToDouble(TextBox9.Text), Convert.ToDouble(TextBox8.Text), Convert.ToDouble(TextBox7.Text))
+        End If
+
+
+    End Sub
+
+    Private Sub PictureBox1_Click(sender As System.Object, e As System.EventArgs) Handles PictureBox1.Click
+
+        ' Setting Checked in code raises CheckedChanged, not Click, so the RadioButton1 handler
+        ' does not send a second frame. This handler repeats that one and must be kept in step
+        ' with it.
+        RadioButton1.Checked = True
+        RadioButton2.Checked = False
+        RadioButton3.Checked = False
+
+        Dim Text1 As GaugeText = TryCast(GaugeControl1.GaugeItems.Item("Text1"), GaugeText)
+        Dim Text2 As GaugeText = TryCast(GaugeControl1.GaugeItems.Item("Text2"), GaugeText)
+        Dim Text3 As GaugeText = TryCast(GaugeControl1.GaugeItems.Item("Text3"), GaugeText)
+
+        Dim strWriteval As String
+        Dim slaveAdress As Byte = CType(My.Settings.indirizzo, Byte)
+        Dim FunctionCode As Byte = &H10
+
+        If RadioButton1.Checked Then
+
+
+            CType(GaugeControl1.LinearScales.Item("Scale1"), GaugeScale).Pointers.Item("Marker").Value = 0
+            LabelX1.Visible = True
+            LabelX2.Visible = False
+            LabelX3.Visible = False
+            Text1.ForeColor = Color.Red
+            Text2.ForeColor = Color.Black
+            Text3.ForeColor = Color.Black
+
+            OPENSTARGATE()
+
+            Dim startAddress As UInt16 = "1002"
+            strWriteval = CType(0, String)
+            Dim Data1 As UInt16() = {CType(strWriteval, UInt16)}
+            Dim ByteDataValue As Byte() = DataType.Word.ToByteArray(Data1)
+            Dim data() As Byte = WriteHolingRegisters(slaveAdress, FunctionCode, startAddress, ByteDataValue)
+            serialPort.Write(data, 0, data.Length)
+            CLOSESTARGATE()
+            GroupBox1.Visible = True
+            GroupBox2.Visible = False
+            GroupBox3.Visible = False
+            Grafico.Visible = False
+        End If
+
+    End Sub
+
+    Private Sub PictureBox2_Click(sender As System.Object, e As System.EventArgs) Handles PictureBox2.Click
+
+        ' Repeats the RadioButton2 handler after selecting mode 1. The two must be kept in step.
+        RadioButton1.Checked = False
+        RadioButton2.Checked = True
+        RadioButton3.Checked = False
+
+
+        Dim Text1 As GaugeText = TryCast(GaugeControl1.GaugeItems.Item("Text1"), GaugeText)
+        Dim Text2 As GaugeText = TryCast(GaugeControl1.GaugeItems.Item("Text2"), GaugeText)
+        Dim Text3 As GaugeText = TryCast(GaugeControl1.GaugeItems.Item("Text3"), GaugeText)
+
+
+        Dim strWriteval As String
+        Dim slaveAdress As Byte = CType(My.Settings.indirizzo, Byte)
+        Dim FunctionCode As Byte = &H10
+
+        If RadioButton2.Checked Then
+
+            CType(GaugeControl1.LinearScales.Item("Scale1"), GaugeScale).Pointers.Item("Marker").Value = 1
+
+            Text2.ForeColor = Color.Red
+            Text1.ForeColor = Color.Black
+            Text3.ForeColor = Color.Black
+
+            OPENSTARGATE()
+
+            Dim startAddress As UInt16 = "1002"
+            strWriteval = CType(1, String)
+            Dim Data1 As UInt16() = {CType(strWriteval, UInt16)}
+            Dim ByteDataValue As Byte() = DataType.Word.ToByteArray(Data1)
+            Dim data() As Byte = WriteHolingRegisters(slaveAdress, FunctionCode, startAddress, ByteDataValue)
+            serialPort.Write(data, 0, data.Length)
+            CLOSESTARGATE()
+            GroupBox1.Visible = False
+            GroupBox2.Visible = True
+            GroupBox3.Visible = False
+
+            LabelX1.Visible = False
+            LabelX2.Visible = True
+            LabelX3.Visible = False
+
+            Grafico.Visible = True
+            Grafico.Location = New Point(Location.X + Me.Width + 10, Location.Y)
+            impostagrafico(Convert.ToDouble(TextBox10.Text), Convert.ToDouble(TextBox9.Text), Convert.ToDouble(TextBox8.Text), Convert.ToDouble(TextBox7.Text))
+
+        End If
+
+
+    End Sub
+
+    Private Sub PictureBox3_Click(sender As System.Object, e As System.EventArgs) Handles PictureBox3.Click
+
+        ' Repeats the RadioButton3 handler after selecting mode 2. The two must be kept in step.
+        RadioButton1.Checked = False
+        RadioButton2.Checked = False
+        RadioButton3.Checked = True
+
+        Dim Text1 As GaugeText = TryCast(GaugeControl1.GaugeItems.Item("Text1"), GaugeText)
+        Dim Text2 As GaugeText = TryCast(GaugeControl1.GaugeItems.Item("Text2"), GaugeText)
+        Dim Text3 As GaugeText = TryCast(GaugeControl1.GaugeItems.Item("Text3"), GaugeText)
+
+        Dim strWriteval As String
+        Dim slaveAdress As Byte = CType(My.Settings.indirizzo, Byte)
+        Dim FunctionCode As Byte = &H10
+
+        If RadioButton3.Checked Then
+
+            CType(GaugeControl1.LinearScales.Item("Scale1"), GaugeScale).Pointers.Item("Marker").Value = 2
+
+            Text3.ForeColor = Color.Red
+            Text1.ForeColor = Color.Black
+            Text2.ForeColor = Color.Black
+
+
+            OPENSTARGATE()
+
+            Dim startAddress As UInt16 = "1002"
+            strWriteval = CType(2, String)
+            Dim Data1 As UInt16() = {CType(strWriteval, UInt16)}
+            Dim ByteDataValue As Byte() = DataType.Word.ToByteArray(Data1)
+            Dim data() As Byte = WriteHolingRegisters(slaveAdress, FunctionCode, startAddress, ByteDataValue)
+            serialPort.Write(data, 0, data.Length)
+            CLOSESTARGATE()
+            GroupBox1.Visible = False
+            GroupBox2.Visible = False
+            GroupBox3.Visible = True
+            LabelX1.Visible = False
+            LabelX2.Visible = False
+            LabelX3.Visible = True
+            Grafico.Visible = False
+
+        End If
+
+    End Sub
+
+    ''' <summary>
+    ''' MouseHover fires only after the pointer rests on the image, so the highlight appears after a
+    ''' short delay; MouseLeave restores the normal image.
+    ''' </summary>
+    Private Sub PictureBox1_MouseHover(sender As System.Object, e As System.EventArgs) Handles PictureBox1.MouseHover
+        PictureBox1.Image = My.Resources.PUFISEL
+    End Sub
+
+    Private Sub PictureBox1_MouseLeave(sender As System.Object, e As System.EventArgs) Handles PictureBox1.MouseLeave
+        PictureBox1.Image = My.Resources.PUFINOSEL
+    End Sub
+
+    Private Sub PictureBox2_MouseHover(sender As System.Object, e As System.EventArgs) Handles PictureBox2.MouseHover
+
+        PictureBox2.Image = My.Resources.CLIMSEL
+    End Sub
+
+    Private Sub PictureBox2_MouseLeave(sender As System.Object, e As System.EventArgs) Handles PictureBox2.MouseLeave
+        PictureBox2.Image = My.Resources.CLIMNOSEL
+    End Sub
+
+    Private Sub PictureBox3_MouseHover(sender As System.Object, e As System.EventArgs) Handles PictureBox3.MouseHover
+        PictureBox3.Image = My.Resources.SETPSEL
+    End Sub
+
+    Private Sub PictureBox3_MouseLeave(sender As System.Object, e As System.EventArgs) Handles PictureBox3.MouseLeave
+        PictureBox3.Image = My.Resources.SETPNOSEL
+    End Sub
+End Class
