@@ -34,7 +34,7 @@ Partial Public Class Form1
     ''' Builds and fills the tables, then reads the stored date records block by block to find the
     ''' oldest one. Finally it lays out the plant diagram for the active control mode.
     ''' </summary>
-    Private Sub Form1_Load(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Form1_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.Load
         Dim Subtotalizzato As Integer
         Dim stardat As UShort
 
@@ -54,6 +54,8 @@ Partial Public Class Form1
 
             Carica_Tab_Fabbrica()
             Carica_Tab_CTRL()
+            ' Timer1 refreshes the status every 2 s; a failure in Carica_Tab_Stato stops it again.
+            Timer1.Enabled = True
             Carica_Tab_Stato()
 
 
@@ -349,7 +351,7 @@ Fine:
     ''' Hides the grids and this form, shows Programmazione, then fills it with the setpoints and
     ''' mode read in one request.
     ''' </summary>
-    Private Sub MetroTabItem6_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub MetroTabItem6_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MetroTabItem6.Click
 
         DataGridViewX2.Visible = False
         DataGridViewX3.Visible = False

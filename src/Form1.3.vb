@@ -82,7 +82,7 @@ Partial Public Class Form1
 
 
 
-    Private Sub MetroTabItem9_Click(sender As Object, e As EventArgs)
+    Private Sub MetroTabItem9_Click(sender As Object, e As EventArgs) Handles MetroTabItem9.Click
 
         Me.Hide()
 

@@ -1,3 +1,4 @@
+<Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
 Partial Class Form1
     Inherits System.Windows.Forms.Form
 
@@ -91,6 +92,7 @@ Partial Class Form1
         Me.LabelX7 = New DevComponents.DotNetBar.LabelX()
         Me.PictureBox2 = New System.Windows.Forms.PictureBox()
         Me.LabelX26 = New DevComponents.DotNetBar.LabelX()
+        Me.LabelItem1 = New DevComponents.DotNetBar.LabelItem()
         CType(Me.DataGridViewX1, System.ComponentModel.ISupportInitialize).BeginInit()
         CType(Me.DataGridViewX2, System.ComponentModel.ISupportInitialize).BeginInit()
         CType(Me.DataGridViewX3, System.ComponentModel.ISupportInitialize).BeginInit()
@@ -989,4 +991,41 @@ Partial Class Form1
 
     End Sub
 
+    Friend WithEvents DirectoryEntry1 As System.DirectoryServices.DirectoryEntry
+    Friend WithEvents Column1 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents Descrizione As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents Valore As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents Parametro As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents DataGridViewTextBoxColumn1 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents DataGridViewTextBoxColumn2 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents Column3 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents DataGridViewTextBoxColumn3 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents DataGridViewTextBoxColumn4 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents Column2 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents DataGridViewTextBoxColumn5 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents DataGridViewTextBoxColumn6 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents MetroShell1 As DevComponents.DotNetBar.Metro.MetroShell
+    Friend WithEvents MetroTabPanel1 As DevComponents.DotNetBar.Metro.MetroTabPanel
+    Friend WithEvents MetroTabItem5 As DevComponents.DotNetBar.Metro.MetroTabItem
+    Friend WithEvents MetroTabItem6 As DevComponents.DotNetBar.Metro.MetroTabItem
+    Friend WithEvents MetroTabItem7 As DevComponents.DotNetBar.Metro.MetroTabItem
+    Friend WithEvents MetroTabItem8 As DevComponents.DotNetBar.Metro.MetroTabItem
+    Friend WithEvents MetroTabItem2 As DevComponents.DotNetBar.Metro.MetroTabItem
+    Friend WithEvents MetroTabItem3 As DevComponents.DotNetBar.Metro.MetroTabItem
+    Friend WithEvents MetroTabItem4 As DevComponents.DotNetBar.Metro.MetroTabItem
+    Friend WithEvents MetroTabItem1 As DevComponents.DotNetBar.Metro.MetroTabItem
+    Friend WithEvents MetroTabItem9 As DevComponents.DotNetBar.Metro.MetroTabItem
+    Friend WithEvents ButtonItem1 As DevComponents.DotNetBar.ButtonItem
+    Friend WithEvents QatCustomizeItem1 As DevComponents.DotNetBar.QatCustomizeItem
+    Friend WithEvents MicroChartItem1 As DevComponents.DotNetBar.MicroChartItem
+    Friend WithEvents Timer2 As System.Windows.Forms.Timer
+    Friend WithEvents LabelX10 As DevComponents.DotNetBar.LabelX
+    Friend WithEvents LabelX11 As DevComponents.DotNetBar.LabelX
+    Friend WithEvents LabelX19 As DevComponents.DotNetBar.LabelX
+    Friend WithEvents LabelX21 As DevComponents.DotNetBar.LabelX
+    Friend WithEvents LabelX22 As DevComponents.DotNetBar.LabelX
+    Friend WithEvents LabelX25 As DevComponents.DotNetBar.LabelX
+    Friend WithEvents LabelX26 As DevComponents.DotNetBar.LabelX
+    Friend WithEvents PanelEx1 As DevComponents.DotNetBar.PanelEx
+    Friend WithEvents PictureBox3 As System.Windows.Forms.PictureBox
 End Class

@@ -358,4 +358,287 @@ Chiudi:
 
     End Sub
 
+    ''' <summary>
+    ''' Reads 20 holding registers from 1000 on the device and fills column 2 of
+    ''' Form1.DataGridViewX1 with the results. Mode 0, 1 or 2 also switches the diagram, visible
+    ''' rows and labels. Every path leaves through Fine.
+    ''' </summary>
+    Private Sub Carica_Tab_Parametri()
+        ' This sub came from Programmazione and names this window Form1.
+        Dim Form1 As Form1 = Me
+        Try
+            ' Port name comes from My.Settings.seriale, not from the seriale field. The line is
+            ' 19200 baud, 8N1.
+            serialPort = New SerialPort(My.Settings.seriale, 19200, Parity.None, 8, StopBits.One)
+            serialPort.Open()
+        Catch ex As Exception
+            ' Any open failure disables Form1.Timer1 before the message and the jump to Fine.
+            Form1.Timer1.Enabled = False
+            MessageBox.Show(Me, ex.Message, "Error", MessageBoxButtons.OK, MessageBoxIcon.Error)
+            errore = 1
+            GoTo Fine
+        End Try
+        ' CByte throws if the stored address is outside 0 to 255.
+        Dim holingRegister As Byte = CByte(My.Settings.indirizzo)
+        Dim functionCodeRead As Byte = &H3 'READ
+        Dim startAddress As UShort = 1000
+        Dim lenght As Integer = 20
+
+
+        Dim hA As Byte() = Form1.ReadHolingRegisters(holingRegister, functionCodeRead, startAddress, CUShort(lenght))
+
+        Form1.txtSendMsg.Text = Form1.DisplayValue(hA)
+        serialPort.Write(hA, 0, hA.Length)
+        ' Only what arrived in these fixed 100 ms is read. At 19200 baud a 45-byte reply (3 header
+        ' + 40 data + 2 CRC) takes about 23 ms.
+        System.Threading.Thread.Sleep(100)
+        ' Fewer than six bytes counts as no device. A five-byte Modbus exception reply therefore
+        ' also ends up at "Device not found".
+        If serialPort.BytesToRead > 5 Then
+
+            ' In VB the bound is the upper index, so this buffer has BytesToRead + 1 elements.
+            Dim rBuffer As Byte() = New Byte(serialPort.BytesToRead) {}
+
+            serialPort.Read(rBuffer, 0, rBuffer.Length)
+            Form1.txtReceiMsg.Text = Form1.DisplayValue(rBuffer)
+
+            ' Get Result Modbus
+            Dim iBuffer As Byte() = New Byte(rBuffer.Length - 5) {}
+            ' Skips the three Modbus reply header bytes (slave address, function code, byte
+            ' count). iBuffer gets rBuffer.Length - 4 elements.
+            Array.Copy(rBuffer, 3, iBuffer, 0, iBuffer.Length)
+            Dim iValue As UShort() = DataType.Word.ToArray(iBuffer)
+
+            Form1.txtResult.Text = String.Empty
+            Dim i = 0
+            Dim v = 0
+
+            Dim temp As String
+            For Each _Value As UShort In iValue
+                Form1.txtResult.Text += String.Format("{0}/", _Value)
+                ' Only even-indexed words are used. v counts the words taken and is the grid row,
+                ' so 20 registers fill rows 0 to 9, which must exist.
+                If i Mod 2 = 0 Then
+                    temp = String.Format("{0}" & vbCrLf, _Value)
+                    If v = 1 Then
+                        ' Stored in tenths: 235 shows as 23.5.
+                        Form1.DataGridViewX1.Rows(v).Cells(2).Value = CDbl(temp) / 10
+                    ElseIf v = 2 Then
+                        ' The mode register picks the diagram image and which rows and labels
+                        ' show. Any other value is written as its text and leaves the layout
+                        ' unchanged.
+                        Select Case _Value
+                            Case 0
+                                Form1.DataGridViewX1.Rows(v).Cells(2).Value = "MISC. PUNTO FISSO"
+                                Form1.DataGridViewX2.Rows(12).Visible = False
+                                Form1.DataGridViewX2.Rows(13).Visible = False
+                                Form1.DataGridViewX2.Rows(14).Visible = False
+                                Form1.DataGridViewX2.Rows(15).Visible = False
+                                Form1.DataGridViewX2.Rows(16).Visible = False
+                                Form1.PictureBox1.Image = My.Resources.PUFINOSEL
+                                Form1.LabelX1.Text = "INGRESSO ACQUA" + vbCrLf + "CALDA"
+                                Form1.LabelX2.Text = "INGRESSO ACQUA" + vbCrLf + "FREDDA"
+                                Form1.LabelX3.Text = "USCITA ACQUA" + vbCrLf + "MISCELATA"
+                                ' Shows whatever DataGridViewX2 row 11 holds now, not a value read
+                                ' in this call.
+                                Form1.LabelX7.Text = Form1.DataGridViewX2.Rows(11).Cells(2).Value & " °C"
+                                Form1.LabelX8.Visible = True
+                                Form1.LabelX9.Visible = True
+                                Form1.LabelX10.Visible = False
+                                Form1.LabelX11.Visible = False
+                                Form1.LabelX12.Visible = False
+                                Form1.LabelX13.Visible = False
+                                Form1.LabelX14.Visible = False
+                                Form1.LabelX19.Visible = False
+                                Form1.LabelX20.Visible = False
+                                Form1.LabelX21.Visible = False
+                                Form1.LabelX22.Visible = False
+                                Form1.LabelX23.Visible = False
+                            ' Unlike cases 0 and 2, this leaves the LabelX1 to LabelX3 texts as
+                            ' they were.
+                            Case 1
+                                Form1.DataGridViewX1.Rows(v).Cells(2).Value = "FUNZIONE CLIMATICA"
+                                Form1.DataGridViewX2.Rows(12).Visible = True
+                                Form1.DataGridViewX2.Rows(13).Visible = True
+                                Form1.DataGridViewX2.Rows(14).Visible = True
+                                Form1.DataGridViewX2.Rows(15).Visible = True
+                                Form1.DataGridViewX2.Rows(16).Visible = False
+                                Form1.PictureBox1.Image = My.Resources.CLIMNOSEL
+                                Form1.LabelX8.Visible = True
+                                Form1.LabelX9.Visible = True
+                                Form1.LabelX10.Visible = True
+                                Form1.LabelX11.Visible = True
+                                Form1.LabelX12.Visible = True
+                                Form1.LabelX13.Visible = True
+                                Form1.LabelX14.Visible = True
+                                Form1.LabelX19.Visible = False
+                                Form1.LabelX20.Visible = False
+                                Form1.LabelX21.Visible = False
+                                Form1.LabelX22.Visible = False
+                                Form1.LabelX23.Visible = False
+                                Form1.LabelX7.Image = My.Resources.iconfinder_9_2169613
+                                Form1.LabelX9.Text = Form1.DataGridViewX2.Rows(13).Cells(2).Value & " °C"
+                            Case 2
+                                Form1.DataGridViewX1.Rows(v).Cells(2).Value = "IMP. ANALOGICA SETPOINT"
+                                Form1.DataGridViewX2.Rows(12).Visible = False
+                                Form1.DataGridViewX2.Rows(13).Visible = False
+                                Form1.DataGridViewX2.Rows(14).Visible = False
+                                Form1.DataGridViewX2.Rows(15).Visible = False
+                                Form1.DataGridViewX2.Rows(16).Visible = True
+                                Form1.PictureBox1.Image = My.Resources.SETPNOSEL
+                                Form1.LabelX1.Text = "INGRESSO ACQUA" + vbCrLf + "CALDA"
+                                Form1.LabelX2.Text = "INGRESSO ACQUA" + vbCrLf + "FREDDA"
+                                Form1.LabelX3.Text = "USCITA ACQUA" + vbCrLf + "MISCELATA"
+                                Form1.LabelX8.Visible = True
+                                Form1.LabelX9.Visible = True
+                                Form1.LabelX10.Visible = False
+                                Form1.LabelX11.Visible = False
+                                Form1.LabelX12.Visible = False
+                                Form1.LabelX13.Visible = False
+                                Form1.LabelX14.Visible = False
+                                Form1.LabelX19.Visible = True
+                                Form1.LabelX20.Visible = True
+                                Form1.LabelX21.Visible = True
+                                Form1.LabelX22.Visible = True
+                                Form1.LabelX23.Visible = True
+                                Form1.LabelX7.Text = Form1.DataGridViewX2.Rows(11).Cells(2).Value & " °C"
+                                Form1.LabelX9.Text = Form1.DataGridViewX2.Rows(16).Cells(2).Value & " °C"
+                            Case Else
+                                Form1.DataGridViewX1.Rows(v).Cells(2).Value = temp
+                        End Select
+                    ElseIf v = 4 Then
+                        ' Also tenths, as for row 1.
+                        Form1.DataGridViewX1.Rows(v).Cells(2).Value = CDbl(temp) / 10
+                    Else
+                        ' Values from 60000 up are shown as negatives, e.g. 65526 becomes -10.
+                        ' 32768 to 59999 stay positive.
+                        If _Value < 60000 Then
+                            Form1.DataGridViewX1.Rows(v).Cells(2).Value = _Value
+                        Else
+                            Form1.DataGridViewX1.Rows(v).Cells(2).Value = -(65536 - _Value)
+                        End If
+                    End If
+                    v = v + 1
+                End If
+                i = i + 1
+            Next
+        Else
+            ' The port is still open here and is closed at Fine.
+            MsgBox("Device not found", MsgBoxStyle.Critical, "Comication Error")
+            errore = 1
+            impostazioni.Show()
+            Me.Hide()
+            GoTo Fine
+        End If
+
+        ' Copies by row index, so ParametriDgv needs at least as many rows as DataGridViewX1.
+        If Parametri.Visible Then
+            For Each riga As DataGridViewRow In Form1.DataGridViewX1.Rows
+                Parametri.ParametriDgv.Rows(riga.Index).Cells(2).Value = riga.Cells(2).Value
+            Next
+        End If
+
+Fine:
+        serialPort.Close()
+    End Sub
+
+    ''' <summary>
+    ''' Reads the factory registers from 2000 into column 2 of DataGridViewX3.
+    ''' </summary>
+    Private Sub Carica_Tab_Fabbrica()
+        Carica_Tabella(DataGridViewX3, 2000)
+    End Sub
+
+    ''' <summary>
+    ''' Reads the command registers from 3000 into column 2 of DataGridViewX4.
+    ''' </summary>
+    Private Sub Carica_Tab_CTRL()
+        Carica_Tabella(DataGridViewX4, 3000)
+    End Sub
+
+    ''' <summary>
+    ''' Reads two words per row of the grid from startAddress and writes the even ones into column
+    ''' 2, values of 60000 and above as negatives. No reply leaves the column as it was.
+    ''' </summary>
+    Private Sub Carica_Tabella(ByVal tabella As DataGridView, ByVal startAddress As UShort)
+        Try
+            serialPort = New SerialPort(My.Settings.seriale, 19200, Parity.None, 8, StopBits.One)
+            serialPort.Open()
+        Catch ex As Exception
+            Timer1.Enabled = False
+            MessageBox.Show(Me, ex.Message, "Error", MessageBoxButtons.OK, MessageBoxIcon.Error)
+            Exit Sub
+        End Try
+
+        Dim hA As Byte() = ReadHolingRegisters(My.Settings.indirizzo, 3, startAddress, tabella.Rows.Count * 2)
+        txtSendMsg.Text = DisplayValue(hA)
+        serialPort.Write(hA, 0, hA.Length)
+        System.Threading.Thread.Sleep(100)
+        If serialPort.BytesToRead > 5 Then
+            Dim rBuffer As Byte() = New Byte(serialPort.BytesToRead) {}
+            serialPort.Read(rBuffer, 0, rBuffer.Length)
+            txtReceiMsg.Text = DisplayValue(rBuffer)
+            Dim iBuffer As Byte() = New Byte(rBuffer.Length - 5) {}
+            Array.Copy(rBuffer, 3, iBuffer, 0, iBuffer.Length)
+            Dim iValue As UShort() = DataType.Word.ToArray(iBuffer)
+            For v As Integer = 0 To tabella.Rows.Count - 1
+                If iValue(2 * v) < 60000 Then
+                    tabella.Rows(v).Cells(2).Value = iValue(2 * v)
+                Else
+                    tabella.Rows(v).Cells(2).Value = -(65536 - iValue(2 * v))
+                End If
+            Next
+        End If
+        serialPort.Close()
+    End Sub
+
+    ''' <summary>
+    ''' Builds a Modbus RTU read request: slave, function, start high/low, quantity high/low, then
+    ''' the CRC low byte first.
+    ''' </summary>
+    Public Function ReadHolingRegisters(ByVal slaveAddress As Byte, ByVal functionCode As Byte, ByVal startAddress As UShort, ByVal numberOfPoints As UShort) As Byte()
+        Dim frame As Byte() = {slaveAddress, functionCode, startAddress >> 8, startAddress And &HFF, numberOfPoints >> 8, numberOfPoints And &HFF, 0, 0}
+        AggiungiCRC(frame)
+        Return frame
+    End Function
+
+    ''' <summary>
+    ''' Shows a frame as hex bytes separated by spaces.
+    ''' </summary>
+    Public Function DisplayValue(ByVal bytes As Byte()) As String
+        Return BitConverter.ToString(bytes).Replace("-", " ")
+    End Function
+
+    Private Sub Timer1_Tick(sender As Object, e As EventArgs) Handles Timer1.Tick
+        Carica_Tab_Stato()
+    End Sub
+
+    Private Sub MetroTabItem2_Click(sender As Object, e As EventArgs) Handles MetroTabItem2.Click
+        Parametri.Show()
+    End Sub
+
+    Private Sub MetroTabItem4_Click(sender As Object, e As EventArgs) Handles MetroTabItem4.Click
+        Timer1.Enabled = False
+        impostazioni.Show()
+        Me.Hide()
+    End Sub
+
+    Private Sub MetroTabItem1_Click(sender As Object, e As EventArgs) Handles MetroTabItem1.Click
+        Application.Exit()
+    End Sub
+
+    ''' <summary>
+    ''' A click on the external probe, setpoint or mixed water value opens its live chart.
+    ''' </summary>
+    Private Sub Valore_Click(sender As Object, e As EventArgs) Handles LabelX13.Click, LabelX9.Click, LabelX7.Click
+        If sender Is LabelX13 Then
+            graficoint = 0
+        ElseIf sender Is LabelX9 Then
+            graficoint = 1
+        Else
+            graficoint = 2
+        End If
+        Instagrafici.Show()
+    End Sub
+
 End Class
