@@ -12,4 +12,4 @@ gcc -shared -fPIC -o stubs/ttyshim.so stubs/ttyshim.c -ldl
 dotnet build stubs/Device/Device.vbproj -nologo -v q
 dotnet build tests/Tests.vbproj -nologo -v q
 cd tests/bin/Debug/net48
-LANG=it_IT.UTF-8 MONO_IOMAP=all LD_PRELOAD=$OLDPWD/stubs/ttyshim.so xvfb-run -a mono xunit.console.exe Tests.dll -noappdomain
+LANG=it_IT.UTF-8 MONO_IOMAP=all LD_PRELOAD=$OLDPWD/stubs/ttyshim.so xvfb-run -a mono xunit.console.exe Tests.dll -noappdomain -parallel none

@@ -35,7 +35,20 @@ Public Class Dispositivo
         End Using
     End Sub
 
+    ''' <summary>Changes a register of the device, as a write from the line does.</summary>
+    Public Sub Scrivi(indirizzo As UShort, valore As UShort)
+        Using linea As New IO.Ports.SerialPort(Porta, 19200)
+            linea.Open()
+            Dim frame = WriteHolingRegisters(1, 16, indirizzo, DataType.Word.ToByteArray({valore}))
+            linea.Write(frame, 0, frame.Length)
+            Thread.Sleep(200)
+            linea.DiscardInBuffer()
+        End Using
+    End Sub
+
     Public Sub Dispose() Implements IDisposable.Dispose
+        ' The program's windows go first, so that no timer reads a device that is gone.
+        Chiudi()
         device.Kill()
         socat.Kill()
     End Sub

@@ -1,0 +1,69 @@
+''' <summary>Form1's refresh, its Parametri window and its failure paths.</summary>
+Public Class Monitoraggio
+    Implements IDisposable
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        Chiudi()
+    End Sub
+
+    <Fact>
+    Public Sub TimerTickShowsChangedRegister()
+        Using dispositivo As New Dispositivo()
+            Connetti(dispositivo.Porta)
+            Esegui(Sub() dispositivo.Scrivi(11, 500))
+            Assert.True(Attendi(Function() Programma.Forms.Form1.LabelX7.Text = "50 °C"))
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub ParametriTabShowsRowsAndRefreshes()
+        Using dispositivo As New Dispositivo()
+            Connetti(dispositivo.Porta)
+            Esegui(Sub()
+                       Programma.Forms.Form1.MetroTabItem2.PerformClick()
+                       Dim p = Programma.Forms.Parametri
+                       Assert.True(p.Visible)
+                       Assert.Equal(17, p.StatoDgv.Rows.Count)
+                       Assert.Equal("Stato pompa", p.StatoDgv.Rows(15).Cells(1).Value)
+                       Assert.Equal("MISC. PUNTO FISSO", p.ParametriDgv.Rows(2).Cells(2).Value)
+                       dispositivo.Scrivi(12, 30)
+                   End Sub)
+            Assert.True(Attendi(Function() Programma.Forms.Parametri.StatoDgv.Rows(12).Cells(2).Value = 3.0))
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub FailureReturnsToImpostazioni()
+        Using dispositivo As New Dispositivo()
+            ' A node the device does not answer.
+            Connetti(dispositivo.Porta, 2)
+            Esegui(Sub()
+                       Assert.Contains("Device not found", Messaggi)
+                       Assert.False(Programma.Forms.Form1.Timer1.Enabled)
+                       Assert.True(Programma.Forms.impostazioni.Visible)
+                   End Sub)
+        End Using
+        ' A port that cannot open.
+        Chiudi()
+        Connetti("/tmp/nessuna/porta")
+        Esegui(Sub()
+                   Assert.NotEmpty(Messaggi)
+                   Assert.False(Programma.Forms.Form1.Timer1.Enabled)
+                   Assert.True(Programma.Forms.impostazioni.Visible)
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub WrongValveFirmwareEndsSession()
+        Using dispositivo As New Dispositivo("0=258")
+            Connetti(dispositivo.Porta)
+            Assert.True(Attendi(Function() Messaggi.Any(Function(m) m.Contains("valvola miscelatrice errata"))))
+            Esegui(Sub()
+                       Assert.False(Programma.Forms.Form1.Visible)
+                       Assert.False(Programma.Forms.Form1.Timer1.Enabled)
+                       Assert.True(Programma.Forms.impostazioni.Visible)
+                   End Sub)
+        End Using
+    End Sub
+
+End Class
