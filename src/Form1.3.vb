@@ -138,8 +138,8 @@ Partial Public Class Form1
             Dim row As DataGridViewRow
             For Each row In Impianti.DataGridView1.Rows
                 If row.Cells(0).Value = impostazioni.TextBoxX2.Text Then
-                    row.Selected = True
                     Impianti.DataGridView1.Rows(0).Selected = False
+                    row.Selected = True
                     Exit For
                 End If
             Next

@@ -134,6 +134,12 @@ Namespace System.Windows.Forms.DataVisualization.Charting
             Return List.Count - 1
         End Function
 
+        Public ReadOnly Property Count As Integer
+            Get
+                Return List.Count
+            End Get
+        End Property
+
         Default Public ReadOnly Property Item(index As Integer) As DataPoint
             Get
                 Return List(index)
