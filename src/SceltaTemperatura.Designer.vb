@@ -31,6 +31,7 @@ Partial Class SceltaTemperatura
         '
         GaugeLinearScale1.Name = "Scale1"
         GaugePointer1.Name = "Bar"
+        GaugePointer1.Bar = True
         GaugeLinearScale1.Pointers.Add(GaugePointer1)
         GaugePointer2.Name = "Marker"
         GaugePointer2.AllowUserChange = True

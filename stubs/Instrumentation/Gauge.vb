@@ -32,13 +32,14 @@ Namespace DevComponents.Instrumentation
         Inherits GaugeScale
     End Class
 
-    ' A pointer the user can change is drawn as a marker triangle, any other as a filled bar
-    ' from MinValue to Value.
+    ' A Bar pointer is drawn as a filled bar from MinValue to Value, any other as a marker
+    ' triangle.
     Public Class GaugePointer
         Public Property Name As String
         Public Property Value As Double
         Public Property SnapInterval As Double
         Public Property AllowUserChange As Boolean
+        Public Property Bar As Boolean
         Public Property Color As Color = Color.SteelBlue
     End Class
 
@@ -133,7 +134,7 @@ Namespace DevComponents.Instrumentation
                 For Each p In scale.Pointers
                     Dim x = ValueToX(scale, p.Value)
                     Using b As New SolidBrush(p.Color)
-                        If p.AllowUserChange Then
+                        If Not p.Bar Then
                             g.FillPolygon(b, {New PointF(x, y - 2), New PointF(x - 7, y - 16), New PointF(x + 7, y - 16)})
                         Else
                             Dim x0 = ValueToX(scale, scale.MinValue)
