@@ -7,6 +7,22 @@ Public Class Monitoraggio
     End Sub
 
     <Fact>
+    Public Sub ClimaticModeLaysOutItsDiagram()
+        Using dispositivo As New Dispositivo("1002=1")
+            Connetti(dispositivo.Porta)
+            Esegui(Sub()
+                       Dim f = Programma.Forms.Form1
+                       Assert.Equal("FUNZIONE CLIMATICA", f.DataGridViewX1.Rows(2).Cells(2).Value)
+                       Assert.True(f.DataGridViewX2.Rows(13).Visible)
+                       Assert.True(f.LabelX17.Visible)
+                       Assert.False(f.LabelX1.Visible)
+                       Assert.Equal("48 °C", f.LabelX9.Text)
+                       Assert.Equal(New Drawing.Point(330, 78), f.LabelX9.Location)
+                   End Sub)
+        End Using
+    End Sub
+
+    <Fact>
     Public Sub TimerTickShowsChangedRegister()
         Using dispositivo As New Dispositivo()
             Connetti(dispositivo.Porta)
