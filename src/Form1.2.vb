@@ -34,7 +34,7 @@ Partial Public Class Form1
     ''' Builds and fills the tables, then reads the stored date records block by block to find the
     ''' oldest one. Finally it lays out the plant diagram for the active control mode.
     ''' </summary>
-    Private Sub Form1_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.Load
+    Private Sub Form1_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.Shown
         Dim Subtotalizzato As Integer
         Dim stardat As UShort
 

@@ -174,22 +174,20 @@ Partial Public Class Form1
         Dim functionId As Byte = 3
         ' Offset 0 is register 40001 in Modbus numbering.
         Dim startAddress As UInt16 = 0 '40001-40001
-        Dim numOfPoints As Integer = 32
+        Dim numOfPoints As Integer = 34
         Dim writeBytes() As Byte = ReadHolingRegisters(slaveId, functionId, startAddress, numOfPoints)
 
 
         txtSendMsg.Text = DisplayValue(writeBytes)
 
         serialPort.Write(writeBytes, 0, writeBytes.Length)
-        ' The reply is read after a fixed 100 ms wait. At 19200 baud a full 69-byte reply (3
-        ' header bytes, 64 data bytes, 2 CRC bytes) takes about 36 ms. Any part that arrives after
+        ' The reply is read after a fixed 100 ms wait. At 19200 baud a full 73-byte reply (3
+        ' header bytes, 68 data bytes, 2 CRC bytes) takes about 38 ms. Any part that arrives after
         ' the wait is not read.
         System.Threading.Thread.Sleep(100)
         ' Five bytes or fewer counts as no reply and goes to the "Device not found" branch.
         If serialPort.BytesToRead > 5 Then
-            ' VB array bounds are inclusive, so packets is one byte longer than BytesToRead. For
-            ' 69 bytes it holds 70, and the last one stays 0.
-            Dim packets(serialPort.BytesToRead) As Byte
+            Dim packets(serialPort.BytesToRead - 1) As Byte
 
             serialPort.Read(packets, 0, packets.Length)
 
@@ -198,7 +196,7 @@ Partial Public Class Form1
             '//Get value from addr 40001 - 40002 (Real Value byte 0 to 9)
             Dim valueBytes(packets.Length - 5) As Byte
             ' Skips slave id, function code and byte count. valueBytes holds packets.Length - 4
-            ' bytes, so 70 gives 66.
+            ' bytes, so 73 gives 69: the 68 data bytes make 34 words and the odd CRC byte is left.
             Array.Copy(packets, 3, valueBytes, 0, valueBytes.Length)
 
             Dim values() As UInt16 = DataType.Word.ToArray(valueBytes)
@@ -359,7 +357,7 @@ Chiudi:
     End Sub
 
     ''' <summary>
-    ''' Reads 20 holding registers from 1000 on the device and fills column 2 of
+    ''' Reads 22 holding registers from 1000 on the device and fills column 2 of
     ''' Form1.DataGridViewX1 with the results. Mode 0, 1 or 2 also switches the diagram, visible
     ''' rows and labels. Every path leaves through Fine.
     ''' </summary>
@@ -382,22 +380,21 @@ Chiudi:
         Dim holingRegister As Byte = CByte(My.Settings.indirizzo)
         Dim functionCodeRead As Byte = &H3 'READ
         Dim startAddress As UShort = 1000
-        Dim lenght As Integer = 20
+        Dim lenght As Integer = 22
 
 
         Dim hA As Byte() = Form1.ReadHolingRegisters(holingRegister, functionCodeRead, startAddress, CUShort(lenght))
 
         Form1.txtSendMsg.Text = Form1.DisplayValue(hA)
         serialPort.Write(hA, 0, hA.Length)
-        ' Only what arrived in these fixed 100 ms is read. At 19200 baud a 45-byte reply (3 header
-        ' + 40 data + 2 CRC) takes about 23 ms.
+        ' Only what arrived in these fixed 100 ms is read. At 19200 baud a 49-byte reply (3 header
+        ' + 44 data + 2 CRC) takes about 26 ms.
         System.Threading.Thread.Sleep(100)
         ' Fewer than six bytes counts as no device. A five-byte Modbus exception reply therefore
         ' also ends up at "Device not found".
         If serialPort.BytesToRead > 5 Then
 
-            ' In VB the bound is the upper index, so this buffer has BytesToRead + 1 elements.
-            Dim rBuffer As Byte() = New Byte(serialPort.BytesToRead) {}
+            Dim rBuffer As Byte() = New Byte(serialPort.BytesToRead - 1) {}
 
             serialPort.Read(rBuffer, 0, rBuffer.Length)
             Form1.txtReceiMsg.Text = Form1.DisplayValue(rBuffer)
@@ -405,7 +402,7 @@ Chiudi:
             ' Get Result Modbus
             Dim iBuffer As Byte() = New Byte(rBuffer.Length - 5) {}
             ' Skips the three Modbus reply header bytes (slave address, function code, byte
-            ' count). iBuffer gets rBuffer.Length - 4 elements.
+            ' count). iBuffer gets rBuffer.Length - 4 elements; the odd CRC byte makes no word.
             Array.Copy(rBuffer, 3, iBuffer, 0, iBuffer.Length)
             Dim iValue As UShort() = DataType.Word.ToArray(iBuffer)
 
@@ -417,7 +414,7 @@ Chiudi:
             For Each _Value As UShort In iValue
                 Form1.txtResult.Text += String.Format("{0}/", _Value)
                 ' Only even-indexed words are used. v counts the words taken and is the grid row,
-                ' so 20 registers fill rows 0 to 9, which must exist.
+                ' so 22 registers fill rows 0 to 10, which must exist.
                 If i Mod 2 = 0 Then
                     temp = String.Format("{0}" & vbCrLf, _Value)
                     If v = 1 Then

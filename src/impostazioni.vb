@@ -7,8 +7,8 @@ Public Class impostazioni
     End Sub
 
     ''' <summary>
-    ''' Saves the port and node, then shows a new monitoring window, so that its Load reads the
-    ''' device again after a failure or a change of device.
+    ''' Saves the port and node, then shows a new monitoring window, so that its Shown handler
+    ''' reads the device again after a failure or a change of device.
     ''' </summary>
     Private Sub ButtonX1_Click(sender As Object, e As EventArgs) Handles ButtonX1.Click
         My.Settings.seriale = ComboBox1.Text

@@ -29,11 +29,13 @@ Public Class Avvio
                        Assert.Equal(45.2, stato(11).Cells(2).Value)
                        Assert.Equal(-5.0, stato(12).Cells(2).Value)
                        Assert.Equal("ON", stato(15).Cells(2).Value)
+                       Assert.Equal(50.0, stato(16).Cells(2).Value)
                        Assert.Equal("PUNTO FISSO", f.LabelX5.Text)
                        Assert.Equal("ON", f.LabelX12.Text)
                        Assert.Equal("-5 °C", f.LabelX13.Text)
                        Assert.Equal("MISC. PUNTO FISSO", f.DataGridViewX1.Rows(2).Cells(2).Value)
                        Assert.Equal(2.5, f.DataGridViewX1.Rows(1).Cells(2).Value)
+                       Assert.Equal(1, f.DataGridViewX1.Rows(10).Cells(2).Value)
                        Assert.Equal(2, f.DataGridViewX3.Rows(1).Cells(2).Value)
                        Assert.Equal(1, f.DataGridViewX4.Rows(3).Cells(2).Value)
                        ' Mode 0 lays out the fixed-point diagram, with the setpoint from row 0.

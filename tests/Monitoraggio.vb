@@ -23,6 +23,18 @@ Public Class Monitoraggio
     End Sub
 
     <Fact>
+    Public Sub AnalogSetpointModeShowsSetpointAndVoltage()
+        Using dispositivo As New Dispositivo("1002=2")
+            Connetti(dispositivo.Porta)
+            Esegui(Sub()
+                       Dim f = Programma.Forms.Form1
+                       Assert.Equal("50 °C", f.LabelX9.Text)
+                       Assert.Equal("5 V", f.LabelX23.Text)
+                   End Sub)
+        End Using
+    End Sub
+
+    <Fact>
     Public Sub TimerTickShowsChangedRegister()
         Using dispositivo As New Dispositivo()
             Connetti(dispositivo.Porta)
@@ -55,6 +67,7 @@ Public Class Monitoraggio
             Connetti(dispositivo.Porta, 2)
             Esegui(Sub()
                        Assert.Contains("Device not found", Messaggi)
+                       Assert.False(Programma.Forms.Form1.Visible)
                        Assert.False(Programma.Forms.Form1.Timer1.Enabled)
                        Assert.True(Programma.Forms.impostazioni.Visible)
                    End Sub)
