@@ -69,7 +69,9 @@ Partial Public Class Form1
 
             Dim data_lung As String
             Dim data_rom As String
-            Dim Arr_Data(51) As String
+            ' One slot more than the 53 records, so the last one is compared as the search below
+            ' skips only the top slot.
+            Dim Arr_Data(53) As String
             Dim Minore As String
             Dim Maggiore As Date
 
@@ -194,8 +196,13 @@ Partial Public Class Form1
                     Next
                     ' datas is rebuilt after every even word, so after the loop it holds
                     ' quadra/orologio from words 0 and 2. A string that is not a valid dd/MM/yyyy
-                    ' date makes ParseExact throw.
-                    Arr_Data(j) = Date.ParseExact(datas, "dd/MM/yyyy", DateTimeFormatInfo.InvariantInfo)
+                    ' date ends the list as the all-zero marker does.
+                    Try
+                        Arr_Data(j) = Date.ParseExact(datas, "dd/MM/yyyy", DateTimeFormatInfo.InvariantInfo)
+                    Catch ex As FormatException
+                        ReDim Preserve Arr_Data(j)
+                        GoTo Fine1
+                    End Try
 
                 Else
                     GoTo Fine
@@ -211,9 +218,9 @@ Partial Public Class Form1
 
 Fine1:          'VADO A PRENDERE LA DATA + STORICA
 
-            ' Formatting Now drops the time of day. Starting from today means the result is the
-            ' earliest stored date before today, or today if none is earlier.
-            Maggiore = Format(Now, "dd/MM/yyyy")
+            ' Today has no time of day. Starting from today means the result is the earliest
+            ' stored date before today, or today if none is earlier.
+            Maggiore = Today
 
             For i As Integer = 0 To UBound(Arr_Data) - 1             'MAGGIOR ALR0
 
@@ -227,7 +234,7 @@ Fine1:          'VADO A PRENDERE LA DATA + STORICA
 
 Fine:
 
-        serialPort.Close()
+        serialPort?.Close()
 
         p = 0
 

@@ -215,12 +215,12 @@ Partial Public Class Form1
                     Dim txt As String = String.Format("{0}" & vbCrLf, value)
 
                     If i = 0 Then
-                        ' On i = 0 this reads the row-0 cell as it was left by the previous call.
-                        ' This pass writes row 0 only in the final Else further down.
-                        If DataGridViewX2.Rows(0).Cells(2).Value = "4354" Then
+                        ' The firmware word of this reply is checked before row 0 is written in the
+                        ' final Else further down.
+                        If value = 4354 Then
 
                             LabelX15.Text = "Versione Firmware: 101d"
-                        ElseIf DataGridViewX2.Rows(0).Cells(2).Value = "258" Then
+                        ElseIf value = 258 Then
 
                             ' A firmware word of 258 ends the session here, before any other row
                             ' is written.
@@ -352,7 +352,7 @@ Partial Public Class Form1
         End If
 
 Chiudi:
-        serialPort.Close()
+        serialPort?.Close()
 
     End Sub
 
@@ -536,7 +536,7 @@ Chiudi:
         End If
 
 Fine:
-        serialPort.Close()
+        serialPort?.Close()
     End Sub
 
     ''' <summary>

@@ -46,4 +46,17 @@ Public Class Avvio
         End Using
     End Sub
 
+    <Fact>
+    Public Sub StoredDatesWithoutEndMarkerOrWithBadDateStillLoad()
+        ' 53 dates and no all-zero marker.
+        Dim date53 = Enumerable.Range(0, 53).SelectMany(Function(k) {$"{9000 + 8 * k}={(1 + k Mod 28) * 256 + 1 + k Mod 12}", $"{9001 + 8 * k}=2020"}).ToArray()
+        ' 31/02 as the second date.
+        For Each cambi As String() In {date53, New String() {"9008=7938"}}
+            Using dispositivo As New Dispositivo(cambi)
+                Connetti(dispositivo.Porta)
+                Esegui(Sub() Assert.Equal("45 °C", Programma.Forms.Form1.LabelX9.Text))
+            End Using
+        Next
+    End Sub
+
 End Class
