@@ -115,22 +115,26 @@ Partial Public Class Form1
         Dim val() As String
 
 
-        ' If ImpModBusMix.txt is missing beside the executable this throws, after this form is
-        ' already hidden.
-        Using sr As New StreamReader(path)
-            Do Until sr.Peek() = -1
-                riga = sr.ReadLine()
-                val = riga.Split(","c)
+        ' If ImpModBusMix.txt is missing beside the executable, the error is shown and the list
+        ' stays empty.
+        Try
+            Using sr As New StreamReader(path)
+                Do Until sr.Peek() = -1
+                    riga = sr.ReadLine()
+                    val = riga.Split(","c)
 
-                ' Each line must read "number,name". A non-numeric first field makes CInt throw,
-                ' and a line without a comma leaves no val(1).
-                Dim NumIP As Integer = CInt(val(0))
-                Dim NomeIP As String = val(1)
+                    ' Each line must read "number,name". A non-numeric first field makes CInt throw,
+                    ' and a line without a comma leaves no val(1).
+                    Dim NumIP As Integer = CInt(val(0))
+                    Dim NomeIP As String = val(1)
 
-                Impianti.DataGridView1.Rows.Add(NumIP, NomeIP)
+                    Impianti.DataGridView1.Rows.Add(NumIP, NomeIP)
 
-            Loop
-        End Using
+                Loop
+            End Using
+        Catch Errore As FileNotFoundException
+            MessageBox.Show(Errore.Message, "Error...", MessageBoxButtons.OK, MessageBoxIcon.Error)
+        End Try
 
 
         If impostazioni.ComboBox1.Text <> "" Then

@@ -113,7 +113,10 @@ Partial Public Class Programmazione
             ' Puts the chart 10 pixels to the right of this form, top-aligned; a form at X = 100
             ' and 600 wide puts it at X = 710.
             Grafico.Location = New Point(Location.X + Me.Width + 10, Location.Y)
-            impostagrafico(Convert.ToDouble(TextBox10.Text), Convert.ToDouble(TextBox9.Text), Convert.ToDouble(TextBox8.Text), Convert.ToDouble(TextBox7.Text))
+            ' As in the TextChanged handlers, the curve is drawn once all four fields hold a value.
+            If TextBox10.Text <> "" And TextBox9.Text <> "" And TextBox8.Text <> "" And TextBox7.Text <> "" Then
+                impostagrafico(Convert.ToDouble(TextBox10.Text), Convert.ToDouble(TextBox9.Text), Convert.ToDouble(TextBox8.Text), Convert.ToDouble(TextBox7.Text))
+            End If
 
         End If
 
@@ -334,7 +337,10 @@ Partial Public Class Programmazione
 
             Grafico.Visible = True
             Grafico.Location = New Point(Location.X + Me.Width + 10, Location.Y)
-            impostagrafico(Convert.ToDouble(TextBox10.Text), Convert.ToDouble(TextBox9.Text), Convert.ToDouble(TextBox8.Text), Convert.ToDouble(TextBox7.Text))
+            ' As in the TextChanged handlers, the curve is drawn once all four fields hold a value.
+            If TextBox10.Text <> "" And TextBox9.Text <> "" And TextBox8.Text <> "" And TextBox7.Text <> "" Then
+                impostagrafico(Convert.ToDouble(TextBox10.Text), Convert.ToDouble(TextBox9.Text), Convert.ToDouble(TextBox8.Text), Convert.ToDouble(TextBox7.Text))
+            End If
 
         End If
 

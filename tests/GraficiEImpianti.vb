@@ -57,6 +57,18 @@ Public Class GraficiEImpianti
                    i.Close()
                    Assert.True(Programma.Forms.Form1.Visible)
                End Sub)
+        ' Without the plant file beside the executable the list is empty and the error is shown.
+        Dim impianti = Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "ImpModBusMix.txt")
+        File.Move(impianti, impianti & ".via")
+        Try
+            Esegui(Sub()
+                       Programma.Forms.Form1.MetroTabItem9.PerformClick()
+                       Assert.Empty(Programma.Forms.Impianti.DataGridView1.Rows)
+                       Assert.Contains(Messaggi, Function(m) m.Contains("ImpModBusMix.txt"))
+                   End Sub)
+        Finally
+            File.Move(impianti & ".via", impianti)
+        End Try
     End Sub
 
 End Class

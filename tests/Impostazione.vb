@@ -38,6 +38,9 @@ Public Class Impostazione
     <Fact>
     Public Sub ModeChangeIsWrittenToDevice()
         Esegui(Sub()
+                   ' A curve field that a read without reply left empty: the mode is still written.
+                   Programma.Forms.Programmazione.TextBox10.Text = ""
+                   Clicca(Programma.Forms.Programmazione.PictureBox2)
                    Programma.Forms.Programmazione.RadioButton2.PerformClick()
                    Assert.True(Programma.Forms.Grafico.Visible)
                    Programma.Forms.Form1.MetroTabItem6.PerformClick()
