@@ -34,7 +34,7 @@ Partial Public Class Form1
     ''' Builds and fills the tables, then reads the stored date records block by block to find the
     ''' oldest one. Finally it lays out the plant diagram for the active control mode.
     ''' </summary>
-    Private Sub Form1_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.Shown
+    Private Sub Form1_Shown(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.Shown
         Dim Subtotalizzato As Integer
         Dim stardat As UShort
 
@@ -59,21 +59,18 @@ Partial Public Class Form1
             Carica_Tab_Stato()
 
 
-            Dim ore, hex_ore, hex_ore_asci As String
-            Dim min, hex_min, hex_min_asci As String
-            Dim quadra, orologio, datas, data_alr As String
+            Dim mese, bit_giorno_mese, mese_testo As String
+            Dim giorno, giorno_testo As String
+            Dim giorno_mese, anno, datas As String
 
             Dim start_data As Integer = 9000
             Dim numbyte As Integer = 16
             Dim loopdat As Integer
 
-            Dim data_lung As String
-            Dim data_rom As String
             ' One slot more than the 53 records, so the last one is compared as the search below
             ' skips only the top slot.
             Dim Arr_Data(53) As String
-            Dim Minore As String
-            Dim Maggiore As Date
+            Dim PiuStorica As Date
 
             Try
                 ' The port runs at 19200 baud, 8 data bits, no parity and one stop bit, the same
@@ -108,7 +105,7 @@ Partial Public Class Form1
                 ' so on.
                 Subtotalizzato = stardat + (Math.Round(loopdat / 2, 0) - 1)
 
-                Dim data_sent As Byte() = ReadHolingRegisters(Indirizzo, comando, stardat, loopdat)
+                Dim data_sent As Byte() = ReadHoldingRegisters(Indirizzo, comando, stardat, loopdat)
                 txtSendMsg.Text = DisplayValue(data_sent)
                 serialPort.Write(data_sent, 0, data_sent.Length)
                 ' This is a fixed 100 ms wait. At 19200 baud, with 10 bits per byte, about 192
@@ -134,10 +131,9 @@ Partial Public Class Form1
 
                     txtResult.Text = String.Empty
                     Dim i As Integer = 0
-                    Dim c As Integer = 0
 
-                    quadra = ""
-                    orologio = ""
+                    giorno_mese = ""
+                    anno = ""
                     datas = ""
 
                     For Each data As UShort In ints
@@ -145,35 +141,35 @@ Partial Public Class Form1
                         ' Only even word positions are decoded; odd ones are only listed in
                         ' txtResult.
                         If i Mod 2 = 0 Then
-                            Dim hex As String = String.Format("{0}" & vbNewLine, data)
+                            Dim testo As String = String.Format("{0}" & vbNewLine, data)
                             Select Case i
                                 Case "0"
 
-                                    hex_ore = bitizzo(hex)
+                                    bit_giorno_mese = bitizzo(testo)
 
-                                    ore = BinToInt(Strings.Right(hex_ore, 8))
+                                    mese = BinToInt(Strings.Right(bit_giorno_mese, 8))
                                     ' Single digits get a leading zero because ParseExact with
                                     ' "dd/MM" needs two digits for each part.
-                                    If Len(ore) = 1 Then
-                                        hex_ore_asci = "0" & ore
+                                    If Len(mese) = 1 Then
+                                        mese_testo = "0" & mese
                                     Else
-                                        hex_ore_asci = ore
+                                        mese_testo = mese
                                     End If
 
 
-                                    min = BinToInt(Strings.Left(Strings.Right(hex_ore, 17), 8))
-                                    If Len(min) = 1 Then
-                                        hex_min_asci = "0" & min
+                                    giorno = BinToInt(Strings.Left(Strings.Right(bit_giorno_mese, 17), 8))
+                                    If Len(giorno) = 1 Then
+                                        giorno_testo = "0" & giorno
                                     Else
-                                        hex_min_asci = min
+                                        giorno_testo = giorno
                                     End If
 
-                                    ' min comes first, so it fills the dd part of the date parsed
-                                    ' below and ore fills the MM part.
-                                    quadra = hex_min_asci & "/" & hex_ore_asci
+                                    ' The day fills the dd part of the date parsed below and the
+                                    ' month the MM part.
+                                    giorno_mese = giorno_testo & "/" & mese_testo
 
 
-                                    If quadra = "00/00" Then
+                                    If giorno_mese = "00/00" Then
                                         ' An all-zero day/month marks the end of the stored dates.
                                         ' The array is cut to indices 0..j, and the search below
                                         ' stops at UBound - 1, so empty slot j is never compared.
@@ -184,18 +180,17 @@ Partial Public Class Form1
                                     End If
 
                                 Case "2"
-                                    orologio = CStr(data)
+                                    anno = CStr(data)
 
                             End Select
-                            datas = quadra & "/" & orologio
-                            c = c + 1
+                            datas = giorno_mese & "/" & anno
 
                         End If
                         i = i + 1
 
                     Next
                     ' datas is rebuilt after every even word, so after the loop it holds
-                    ' quadra/orologio from words 0 and 2. A string that is not a valid dd/MM/yyyy
+                    ' giorno_mese/anno from words 0 and 2. A string that is not a valid dd/MM/yyyy
                     ' date ends the list as the all-zero marker does.
                     Try
                         Arr_Data(j) = Date.ParseExact(datas, "dd/MM/yyyy", DateTimeFormatInfo.InvariantInfo)
@@ -220,12 +215,12 @@ Fine1:          'VADO A PRENDERE LA DATA + STORICA
 
             ' Today has no time of day. Starting from today means the result is the earliest
             ' stored date before today, or today if none is earlier.
-            Maggiore = Today
+            PiuStorica = Today
 
             For i As Integer = 0 To UBound(Arr_Data) - 1             'MAGGIOR ALR0
 
-                If Arr_Data(i) < Maggiore Then
-                    Maggiore = Arr_Data(i)
+                If Arr_Data(i) < PiuStorica Then
+                    PiuStorica = Arr_Data(i)
                 End If
 
             Next
@@ -394,7 +389,7 @@ Fine:
         Dim startdat As UInt16 = &H3E8
         Dim lung_registri As Integer = 52
 
-        Dim data_sent As Byte() = ReadHolingRegisters(Indirizzo, comando, startdat, lung_registri)
+        Dim data_sent As Byte() = ReadHoldingRegisters(Indirizzo, comando, startdat, lung_registri)
         serialPort.Write(data_sent, 0, data_sent.Length)
 
         Thread.Sleep(100)
@@ -409,11 +404,10 @@ Fine:
             Dim ints As UInt16() = DataType.Word.ToArray(data_value)
 
             Dim i As Integer = 0
-            Dim c As Integer = 0
-            Dim hex As String
+            Dim testo As String
 
             For Each data As UInt16 In ints
-                hex = String.Format("{0}" & vbNewLine, data)
+                testo = String.Format("{0}" & vbNewLine, data)
                 Select Case i
 
                     Case "0"
@@ -421,22 +415,22 @@ Fine:
                         ' Words of 60000 and above are read as negative: 65526 becomes 0 - (65536
                         ' - 65526) = -10. Values from 32768 to 59999 stay positive.
                         If data < 60000 Then
-                            hex = CStr(data)
+                            testo = CStr(data)
                         Else
-                            hex = CStr(0 - (65536 - data))
+                            testo = CStr(0 - (65536 - data))
                         End If
 
-                        Programmazione.TextBox1.Text = hex
+                        Programmazione.TextBox1.Text = testo
 
-                        Programmazione.TextBox3.Text = hex
+                        Programmazione.TextBox3.Text = testo
 
                     Case "2"
 
                         ' The word is in tenths, so 215 shows as 21.5. Unlike the other setpoints,
                         ' it is not mapped into the negative range.
-                        Programmazione.TextBox2.Text = hex / 10
-                        Programmazione.TextBox12.Text = hex / 10
-                        Programmazione.TextBox11.Text = hex / 10
+                        Programmazione.TextBox2.Text = testo / 10
+                        Programmazione.TextBox12.Text = testo / 10
+                        Programmazione.TextBox11.Text = testo / 10
 
                     Case "4"
 
@@ -499,68 +493,68 @@ Fine:
                     Case "8"
 
                         If data < 60000 Then
-                            hex = CStr(data)
+                            testo = CStr(data)
                         Else
-                            hex = CStr(0 - (65536 - data))
+                            testo = CStr(0 - (65536 - data))
                         End If
 
 
                         ' This value is signed and in tenths: 65516 becomes -20 and shows as -2.
-                        Programmazione.TextBox10.Text = hex / 10
+                        Programmazione.TextBox10.Text = testo / 10
 
 
                     Case "10"
 
                         If data < 60000 Then
-                            hex = CStr(data)
+                            testo = CStr(data)
                         Else
-                            hex = CStr(0 - (65536 - data))
+                            testo = CStr(0 - (65536 - data))
                         End If
 
-                        Programmazione.TextBox9.Text = hex
+                        Programmazione.TextBox9.Text = testo
 
                     Case "12"
 
                         If data < 60000 Then
-                            hex = CStr(data)
+                            testo = CStr(data)
                         Else
-                            hex = CStr(0 - (65536 - data))
+                            testo = CStr(0 - (65536 - data))
                         End If
 
-                        Programmazione.TextBox8.Text = hex
+                        Programmazione.TextBox8.Text = testo
 
                     Case "14"
 
                         If data < 60000 Then
-                            hex = CStr(data)
+                            testo = CStr(data)
                         Else
-                            hex = CStr(0 - (65536 - data))
+                            testo = CStr(0 - (65536 - data))
                         End If
 
-                        Programmazione.TextBox7.Text = hex
+                        Programmazione.TextBox7.Text = testo
 
                     Case "16"
 
                         If data < 60000 Then
-                            hex = CStr(data)
+                            testo = CStr(data)
                         Else
-                            hex = CStr(0 - (65536 - data))
+                            testo = CStr(0 - (65536 - data))
                         End If
 
-                        Programmazione.TextBox5.Text = hex
+                        Programmazione.TextBox5.Text = testo
 
                     Case "18"
 
                         If data < 60000 Then
-                            hex = CStr(data)
+                            testo = CStr(data)
                         Else
-                            hex = CStr(0 - (65536 - data))
+                            testo = CStr(0 - (65536 - data))
                         End If
 
-                        Programmazione.TextBox4.Text = hex
+                        Programmazione.TextBox4.Text = testo
 
                     Case "20"
-                        Programmazione.TextBox6.Text = hex
+                        Programmazione.TextBox6.Text = testo
 
                 End Select
                 i = i + 1

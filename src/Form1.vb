@@ -175,7 +175,7 @@ Partial Public Class Form1
         ' Offset 0 is register 40001 in Modbus numbering.
         Dim startAddress As UInt16 = 0 '40001-40001
         Dim numOfPoints As Integer = 34
-        Dim writeBytes() As Byte = ReadHolingRegisters(slaveId, functionId, startAddress, numOfPoints)
+        Dim writeBytes() As Byte = ReadHoldingRegisters(slaveId, functionId, startAddress, numOfPoints)
 
 
         txtSendMsg.Text = DisplayValue(writeBytes)
@@ -383,7 +383,7 @@ Chiudi:
         Dim lenght As Integer = 22
 
 
-        Dim hA As Byte() = Form1.ReadHolingRegisters(holingRegister, functionCodeRead, startAddress, CUShort(lenght))
+        Dim hA As Byte() = Form1.ReadHoldingRegisters(holingRegister, functionCodeRead, startAddress, CUShort(lenght))
 
         Form1.txtSendMsg.Text = Form1.DisplayValue(hA)
         serialPort.Write(hA, 0, hA.Length)
@@ -567,7 +567,7 @@ Fine:
             Exit Sub
         End Try
 
-        Dim hA As Byte() = ReadHolingRegisters(My.Settings.indirizzo, 3, startAddress, tabella.Rows.Count * 2)
+        Dim hA As Byte() = ReadHoldingRegisters(My.Settings.indirizzo, 3, startAddress, tabella.Rows.Count * 2)
         txtSendMsg.Text = DisplayValue(hA)
         serialPort.Write(hA, 0, hA.Length)
         System.Threading.Thread.Sleep(100)
@@ -593,7 +593,7 @@ Fine:
     ''' Builds a Modbus RTU read request: slave, function, start high/low, quantity high/low, then
     ''' the CRC low byte first.
     ''' </summary>
-    Public Function ReadHolingRegisters(ByVal slaveAddress As Byte, ByVal functionCode As Byte, ByVal startAddress As UShort, ByVal numberOfPoints As UShort) As Byte()
+    Public Function ReadHoldingRegisters(ByVal slaveAddress As Byte, ByVal functionCode As Byte, ByVal startAddress As UShort, ByVal numberOfPoints As UShort) As Byte()
         Dim frame As Byte() = {slaveAddress, functionCode, startAddress >> 8, startAddress And &HFF, numberOfPoints >> 8, numberOfPoints And &HFF, 0, 0}
         AggiungiCRC(frame)
         Return frame

@@ -9,7 +9,7 @@ Module Module1
     ''' Builds a Modbus RTU "write multiple registers" request: slave, function, start, register
     ''' count, byte count, the data, then the CRC.
     ''' </summary>
-    Public Function WriteHolingRegisters(ByVal slaveAddress As Byte, ByVal functionCode As Byte, ByVal startAddress As UShort, ByVal dataBytes As Byte()) As Byte()
+    Public Function WriteHoldingRegisters(ByVal slaveAddress As Byte, ByVal functionCode As Byte, ByVal startAddress As UShort, ByVal dataBytes As Byte()) As Byte()
         Dim frame As Byte() = New Byte(8 + dataBytes.Length) {}
         frame(0) = slaveAddress
         frame(1) = functionCode

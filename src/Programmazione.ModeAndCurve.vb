@@ -35,7 +35,7 @@ Partial Public Class Programmazione
 
         Dim strWriteval As String
         ' A stored address outside 0–255 makes this conversion throw before anything is sent.
-        Dim slaveAdress As Byte = CType(My.Settings.indirizzo, Byte)
+        Dim slaveAddress As Byte = CType(My.Settings.indirizzo, Byte)
         ' Modbus function 16 (&H10) writes multiple holding registers; here it writes a single
         ' register.
         Dim FunctionCode As Byte = &H10
@@ -51,7 +51,7 @@ Partial Public Class Programmazione
             Text2.ForeColor = Color.Black
             Text3.ForeColor = Color.Black
 
-            OPENSTARGATE()
+            ApriPorta()
 
             ' The string is converted to register address 1002 when this line runs. The mode is
             ' stored there as 0, 1 or 2, matching the gauge marker value.
@@ -59,12 +59,12 @@ Partial Public Class Programmazione
             strWriteval = CType(0, String)
             Dim Data1 As UInt16() = {CType(strWriteval, UInt16)}
             Dim ByteDataValue As Byte() = DataType.Word.ToByteArray(Data1)
-            ' The frame is built and written between OPENSTARGATE and CLOSESTARGATE. If the write
+            ' The frame is built and written between ApriPorta and ChiudiPorta. If the write
             ' throws, the marker and labels above have already changed but the group boxes and
             ' chart below keep the previous mode.
-            Dim data() As Byte = WriteHolingRegisters(slaveAdress, FunctionCode, startAddress, ByteDataValue)
+            Dim data() As Byte = WriteHoldingRegisters(slaveAddress, FunctionCode, startAddress, ByteDataValue)
             serialPort.Write(data, 0, data.Length)
-            CLOSESTARGATE()
+            ChiudiPorta()
             GroupBox1.Visible = True
             GroupBox2.Visible = False
             GroupBox3.Visible = False
@@ -81,7 +81,7 @@ Partial Public Class Programmazione
 
 
         Dim strWriteval As String
-        Dim slaveAdress As Byte = CType(My.Settings.indirizzo, Byte)
+        Dim slaveAddress As Byte = CType(My.Settings.indirizzo, Byte)
         Dim FunctionCode As Byte = &H10
 
         If RadioButton2.Checked Then
@@ -92,15 +92,15 @@ Partial Public Class Programmazione
             Text1.ForeColor = Color.Black
             Text3.ForeColor = Color.Black
 
-            OPENSTARGATE()
+            ApriPorta()
 
             Dim startAddress As UInt16 = "1002"
             strWriteval = CType(1, String)
             Dim Data1 As UInt16() = {CType(strWriteval, UInt16)}
             Dim ByteDataValue As Byte() = DataType.Word.ToByteArray(Data1)
-            Dim data() As Byte = WriteHolingRegisters(slaveAdress, FunctionCode, startAddress, ByteDataValue)
+            Dim data() As Byte = WriteHoldingRegisters(slaveAddress, FunctionCode, startAddress, ByteDataValue)
             serialPort.Write(data, 0, data.Length)
-            CLOSESTARGATE()
+            ChiudiPorta()
             GroupBox1.Visible = False
             GroupBox2.Visible = True
             GroupBox3.Visible = False
@@ -129,7 +129,7 @@ Partial Public Class Programmazione
         Dim Text3 As GaugeText = TryCast(GaugeControl1.GaugeItems.Item("Text3"), GaugeText)
 
         Dim strWriteval As String
-        Dim slaveAdress As Byte = CType(My.Settings.indirizzo, Byte)
+        Dim slaveAddress As Byte = CType(My.Settings.indirizzo, Byte)
         Dim FunctionCode As Byte = &H10
 
         If RadioButton3.Checked Then
@@ -141,15 +141,15 @@ Partial Public Class Programmazione
             Text2.ForeColor = Color.Black
 
 
-            OPENSTARGATE()
+            ApriPorta()
 
             Dim startAddress As UInt16 = "1002"
             strWriteval = CType(2, String)
             Dim Data1 As UInt16() = {CType(strWriteval, UInt16)}
             Dim ByteDataValue As Byte() = DataType.Word.ToByteArray(Data1)
-            Dim data() As Byte = WriteHolingRegisters(slaveAdress, FunctionCode, startAddress, ByteDataValue)
+            Dim data() As Byte = WriteHoldingRegisters(slaveAddress, FunctionCode, startAddress, ByteDataValue)
             serialPort.Write(data, 0, data.Length)
-            CLOSESTARGATE()
+            ChiudiPorta()
             GroupBox1.Visible = False
             GroupBox2.Visible = False
             GroupBox3.Visible = True
@@ -262,7 +262,7 @@ Partial Public Class Programmazione
         Dim Text3 As GaugeText = TryCast(GaugeControl1.GaugeItems.Item("Text3"), GaugeText)
 
         Dim strWriteval As String
-        Dim slaveAdress As Byte = CType(My.Settings.indirizzo, Byte)
+        Dim slaveAddress As Byte = CType(My.Settings.indirizzo, Byte)
         Dim FunctionCode As Byte = &H10
 
         If RadioButton1.Checked Then
@@ -276,15 +276,15 @@ Partial Public Class Programmazione
             Text2.ForeColor = Color.Black
             Text3.ForeColor = Color.Black
 
-            OPENSTARGATE()
+            ApriPorta()
 
             Dim startAddress As UInt16 = "1002"
             strWriteval = CType(0, String)
             Dim Data1 As UInt16() = {CType(strWriteval, UInt16)}
             Dim ByteDataValue As Byte() = DataType.Word.ToByteArray(Data1)
-            Dim data() As Byte = WriteHolingRegisters(slaveAdress, FunctionCode, startAddress, ByteDataValue)
+            Dim data() As Byte = WriteHoldingRegisters(slaveAddress, FunctionCode, startAddress, ByteDataValue)
             serialPort.Write(data, 0, data.Length)
-            CLOSESTARGATE()
+            ChiudiPorta()
             GroupBox1.Visible = True
             GroupBox2.Visible = False
             GroupBox3.Visible = False
@@ -307,7 +307,7 @@ Partial Public Class Programmazione
 
 
         Dim strWriteval As String
-        Dim slaveAdress As Byte = CType(My.Settings.indirizzo, Byte)
+        Dim slaveAddress As Byte = CType(My.Settings.indirizzo, Byte)
         Dim FunctionCode As Byte = &H10
 
         If RadioButton2.Checked Then
@@ -318,15 +318,15 @@ Partial Public Class Programmazione
             Text1.ForeColor = Color.Black
             Text3.ForeColor = Color.Black
 
-            OPENSTARGATE()
+            ApriPorta()
 
             Dim startAddress As UInt16 = "1002"
             strWriteval = CType(1, String)
             Dim Data1 As UInt16() = {CType(strWriteval, UInt16)}
             Dim ByteDataValue As Byte() = DataType.Word.ToByteArray(Data1)
-            Dim data() As Byte = WriteHolingRegisters(slaveAdress, FunctionCode, startAddress, ByteDataValue)
+            Dim data() As Byte = WriteHoldingRegisters(slaveAddress, FunctionCode, startAddress, ByteDataValue)
             serialPort.Write(data, 0, data.Length)
-            CLOSESTARGATE()
+            ChiudiPorta()
             GroupBox1.Visible = False
             GroupBox2.Visible = True
             GroupBox3.Visible = False
@@ -359,7 +359,7 @@ Partial Public Class Programmazione
         Dim Text3 As GaugeText = TryCast(GaugeControl1.GaugeItems.Item("Text3"), GaugeText)
 
         Dim strWriteval As String
-        Dim slaveAdress As Byte = CType(My.Settings.indirizzo, Byte)
+        Dim slaveAddress As Byte = CType(My.Settings.indirizzo, Byte)
         Dim FunctionCode As Byte = &H10
 
         If RadioButton3.Checked Then
@@ -371,15 +371,15 @@ Partial Public Class Programmazione
             Text2.ForeColor = Color.Black
 
 
-            OPENSTARGATE()
+            ApriPorta()
 
             Dim startAddress As UInt16 = "1002"
             strWriteval = CType(2, String)
             Dim Data1 As UInt16() = {CType(strWriteval, UInt16)}
             Dim ByteDataValue As Byte() = DataType.Word.ToByteArray(Data1)
-            Dim data() As Byte = WriteHolingRegisters(slaveAdress, FunctionCode, startAddress, ByteDataValue)
+            Dim data() As Byte = WriteHoldingRegisters(slaveAddress, FunctionCode, startAddress, ByteDataValue)
             serialPort.Write(data, 0, data.Length)
-            CLOSESTARGATE()
+            ChiudiPorta()
             GroupBox1.Visible = False
             GroupBox2.Visible = False
             GroupBox3.Visible = True

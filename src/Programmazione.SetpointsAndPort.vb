@@ -93,7 +93,7 @@ Partial Public Class Programmazione
     ''' <summary>
     ''' Opens the port for a write, with the settings every reader uses.
     ''' </summary>
-    Private Sub OPENSTARGATE()
+    Private Sub ApriPorta()
         serialPort = New SerialPort(My.Settings.seriale, 19200, Parity.None, 8, StopBits.One)
         serialPort.Open()
     End Sub
@@ -101,7 +101,7 @@ Partial Public Class Programmazione
     ''' <summary>
     ''' Waits for the device's reply as the readers do, discards it and closes the port.
     ''' </summary>
-    Private Sub CLOSESTARGATE()
+    Private Sub ChiudiPorta()
         System.Threading.Thread.Sleep(100)
         serialPort.DiscardInBuffer()
         serialPort.Close()
@@ -114,11 +114,11 @@ Partial Public Class Programmazione
         If valore < 0 Then
             valore = 65536 + valore
         End If
-        OPENSTARGATE()
+        ApriPorta()
         Dim ByteDataValue As Byte() = DataType.Word.ToByteArray({CUShort(valore)})
-        Dim data() As Byte = WriteHolingRegisters(CType(My.Settings.indirizzo, Byte), &H10, startAddress, ByteDataValue)
+        Dim data() As Byte = WriteHoldingRegisters(CType(My.Settings.indirizzo, Byte), &H10, startAddress, ByteDataValue)
         serialPort.Write(data, 0, data.Length)
-        CLOSESTARGATE()
+        ChiudiPorta()
     End Sub
 
     ''' <summary>

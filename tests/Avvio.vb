@@ -10,7 +10,7 @@ Public Class Avvio
 
     <Fact>
     Public Sub ReadRequestCarriesModbusCrc()
-        Dim frame = Esegui(Function() Programma.Forms.Form1.ReadHolingRegisters(1, 3, 0, 2))
+        Dim frame = Esegui(Function() Programma.Forms.Form1.ReadHoldingRegisters(1, 3, 0, 2))
         Assert.Equal(New Byte() {1, 3, 0, 0, 0, 2, &HC4, &HB}, frame)
     End Sub
 

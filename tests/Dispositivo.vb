@@ -39,7 +39,7 @@ Public Class Dispositivo
     Public Sub Scrivi(indirizzo As UShort, valore As UShort)
         Using linea As New IO.Ports.SerialPort(Porta, 19200)
             linea.Open()
-            Dim frame = WriteHolingRegisters(1, 16, indirizzo, DataType.Word.ToByteArray({valore}))
+            Dim frame = WriteHoldingRegisters(1, 16, indirizzo, DataType.Word.ToByteArray({valore}))
             linea.Write(frame, 0, frame.Length)
             Thread.Sleep(200)
             linea.DiscardInBuffer()
