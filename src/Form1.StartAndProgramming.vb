@@ -121,7 +121,7 @@ Partial Public Class Form1
                     serialPort.Read(data_received, 0, data_received.Length)
                     txtReceiMsg.Text = DisplayValue(data_received)
 
-                    Dim data_value As Byte() = New Byte(data_received.Length - (1 + 4)) {}
+                    Dim data_value As Byte() = New Byte(data_received.Length - 5) {}
 
                     ' Skips the address, function code and byte count that open a Modbus RTU
                     ' reply.
@@ -143,7 +143,7 @@ Partial Public Class Form1
                         If i Mod 2 = 0 Then
                             Dim testo As String = String.Format("{0}" & vbNewLine, data)
                             Select Case i
-                                Case "0"
+                                Case 0
 
                                     bit_giorno_mese = bitizzo(testo)
 
@@ -179,7 +179,7 @@ Partial Public Class Form1
                                         GoTo Fine1
                                     End If
 
-                                Case "2"
+                                Case 2
                                     anno = CStr(data)
 
                             End Select
@@ -398,7 +398,7 @@ Fine:
             Dim data_received As Byte() = New Byte(serialPort.BytesToRead) {}
             serialPort.Read(data_received, 0, data_received.Length)
 
-            Dim data_value As Byte() = New Byte(data_received.Length - (1 + 4)) {}
+            Dim data_value As Byte() = New Byte(data_received.Length - 5) {}
             Array.Copy(data_received, 3, data_value, 0, data_value.Length)
 
             Dim ints As UInt16() = DataType.Word.ToArray(data_value)
@@ -410,7 +410,7 @@ Fine:
                 testo = String.Format("{0}" & vbNewLine, data)
                 Select Case i
 
-                    Case "0"
+                    Case 0
 
                         ' Words of 60000 and above are read as negative: 65526 becomes 0 - (65536
                         ' - 65526) = -10. Values from 32768 to 59999 stay positive.
@@ -424,7 +424,7 @@ Fine:
 
                         Programmazione.TextBox3.Text = testo
 
-                    Case "2"
+                    Case 2
 
                         ' The word is in tenths, so 215 shows as 21.5. Unlike the other setpoints,
                         ' it is not mapped into the negative range.
@@ -432,7 +432,7 @@ Fine:
                         Programmazione.TextBox12.Text = testo / 10
                         Programmazione.TextBox11.Text = testo / 10
 
-                    Case "4"
+                    Case 4
 
                         ' The mode word sets the marker position, the red gauge text, the visible
                         ' group box, the radio button and the label. Values other than 0, 1 and 2
@@ -488,9 +488,9 @@ Fine:
                         End Select
 
                     ' The word at position 6 is read but not shown.
-                    Case "6"
+                    Case 6
 
-                    Case "8"
+                    Case 8
 
                         If data < 60000 Then
                             testo = CStr(data)
@@ -503,7 +503,7 @@ Fine:
                         Programmazione.TextBox10.Text = testo / 10
 
 
-                    Case "10"
+                    Case 10
 
                         If data < 60000 Then
                             testo = CStr(data)
@@ -513,7 +513,7 @@ Fine:
 
                         Programmazione.TextBox9.Text = testo
 
-                    Case "12"
+                    Case 12
 
                         If data < 60000 Then
                             testo = CStr(data)
@@ -523,7 +523,7 @@ Fine:
 
                         Programmazione.TextBox8.Text = testo
 
-                    Case "14"
+                    Case 14
 
                         If data < 60000 Then
                             testo = CStr(data)
@@ -533,7 +533,7 @@ Fine:
 
                         Programmazione.TextBox7.Text = testo
 
-                    Case "16"
+                    Case 16
 
                         If data < 60000 Then
                             testo = CStr(data)
@@ -543,7 +543,7 @@ Fine:
 
                         Programmazione.TextBox5.Text = testo
 
-                    Case "18"
+                    Case 18
 
                         If data < 60000 Then
                             testo = CStr(data)
@@ -553,7 +553,7 @@ Fine:
 
                         Programmazione.TextBox4.Text = testo
 
-                    Case "20"
+                    Case 20
                         Programmazione.TextBox6.Text = testo
 
                 End Select

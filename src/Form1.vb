@@ -19,7 +19,7 @@ Partial Public Class Form1
     Friend WithEvents LabelX7 As DevComponents.DotNetBar.LabelX
     Friend WithEvents LabelX15 As DevComponents.DotNetBar.LabelX
     Friend WithEvents LabelX20 As DevComponents.DotNetBar.LabelX
-    Private LabelItem1 As Object
+    Friend WithEvents LabelItem1 As DevComponents.DotNetBar.LabelItem
 
     Public seriale As String
     Dim serialPort As System.IO.Ports.SerialPort
@@ -212,7 +212,6 @@ Partial Public Class Form1
                 ' and is the row index, so it must stay within rows 0 to 16 built by
                 ' Tabella_Stato.
                 If cnt_ Mod 2 = 0 Then
-                    Dim txt As String = String.Format("{0}" & vbCrLf, value)
 
                     If i = 0 Then
                         ' The firmware word of this reply is checked before row 0 is written in the
@@ -239,23 +238,23 @@ Partial Public Class Form1
                     ' number.
                     If i = 10 Then
                         Select Case value
-                            Case CUShort("7")
+                            Case 7
                                 DataGridViewX2.Rows(i).Cells(2).Value = "PROGRAMMAZIONE"
-                            Case CUShort("1")
+                            Case 1
                                 DataGridViewX2.Rows(i).Cells(2).Value = "OFF"
-                            Case CUShort("2")
+                            Case 2
                                 DataGridViewX2.Rows(i).Cells(2).Value = "PUNTO FISSO"
-                            Case CUShort("9")
+                            Case 9
                                 DataGridViewX2.Rows(i).Cells(2).Value = "PROGR. AVANZATA"
-                            Case CUShort("14")
+                            Case 14
                                 DataGridViewX2.Rows(i).Cells(2).Value = "MANUALE"
-                            Case CUShort("22")
+                            Case 22
                                 DataGridViewX2.Rows(i).Cells(2).Value = "MANUALE"
-                            Case CUShort("6")
+                            Case 6
                                 DataGridViewX2.Rows(i).Cells(2).Value = "MANUALE"
-                            Case CUShort("10")
+                            Case 10
                                 DataGridViewX2.Rows(i).Cells(2).Value = "FUNZ. CLIMATICA"
-                            Case CUShort("18")
+                            Case 18
                                 DataGridViewX2.Rows(i).Cells(2).Value = "SETPOINT ANALOGICO"
                             Case Else
                                 DataGridViewX2.Rows(i).Cells(2).Value = value
@@ -263,11 +262,11 @@ Partial Public Class Form1
                         LabelX5.Text = DataGridViewX2.Rows(i).Cells(2).Value
                     ElseIf i = 9 Then
                         Select Case value
-                            Case CUShort("1")
+                            Case 1
                                 DataGridViewX2.Rows(i).Cells(2).Value = "AL1"
-                            Case CUShort("4")
+                            Case 4
                                 DataGridViewX2.Rows(i).Cells(2).Value = "AL2"
-                            Case CUShort("0")
+                            Case 0
                                 DataGridViewX2.Rows(i).Cells(2).Value = "NESSUNO"
                             Case Else
                                 DataGridViewX2.Rows(i).Cells(2).Value = value
@@ -377,13 +376,13 @@ Chiudi:
             GoTo Fine
         End Try
         ' CByte throws if the stored address is outside 0 to 255.
-        Dim holingRegister As Byte = CByte(My.Settings.indirizzo)
+        Dim slaveAddress As Byte = CByte(My.Settings.indirizzo)
         Dim functionCodeRead As Byte = &H3 'READ
         Dim startAddress As UShort = 1000
-        Dim lenght As Integer = 22
+        Dim length As Integer = 22
 
 
-        Dim hA As Byte() = Form1.ReadHoldingRegisters(holingRegister, functionCodeRead, startAddress, CUShort(lenght))
+        Dim hA As Byte() = ReadHoldingRegisters(slaveAddress, functionCodeRead, startAddress, length)
 
         Form1.txtSendMsg.Text = Form1.DisplayValue(hA)
         serialPort.Write(hA, 0, hA.Length)
@@ -419,7 +418,7 @@ Chiudi:
                     temp = String.Format("{0}" & vbCrLf, _Value)
                     If v = 1 Then
                         ' Stored in tenths: 235 shows as 23.5.
-                        Form1.DataGridViewX1.Rows(v).Cells(2).Value = CDbl(temp) / 10
+                        Form1.DataGridViewX1.Rows(v).Cells(2).Value = _Value / 10
                     ElseIf v = 2 Then
                         ' The mode register picks the diagram image and which rows and labels
                         ' show. Any other value is written as its text and leaves the layout
@@ -505,7 +504,7 @@ Chiudi:
                         End Select
                     ElseIf v = 4 Then
                         ' Also tenths, as for row 1.
-                        Form1.DataGridViewX1.Rows(v).Cells(2).Value = CDbl(temp) / 10
+                        Form1.DataGridViewX1.Rows(v).Cells(2).Value = _Value / 10
                     Else
                         ' Values from 60000 up are shown as negatives, e.g. 65526 becomes -10.
                         ' 32768 to 59999 stay positive.

@@ -33,7 +33,6 @@ Partial Public Class Programmazione
         Dim Text2 As GaugeText = TryCast(GaugeControl1.GaugeItems.Item("Text2"), GaugeText)
         Dim Text3 As GaugeText = TryCast(GaugeControl1.GaugeItems.Item("Text3"), GaugeText)
 
-        Dim strWriteval As String
         ' A stored address outside 0–255 makes this conversion throw before anything is sent.
         Dim slaveAddress As Byte = CType(My.Settings.indirizzo, Byte)
         ' Modbus function 16 (&H10) writes multiple holding registers; here it writes a single
@@ -43,7 +42,7 @@ Partial Public Class Programmazione
         If RadioButton1.Checked Then
 
 
-            CType(GaugeControl1.LinearScales.Item("Scale1"), GaugeScale).Pointers.Item("Marker").Value = 0
+            GaugeControl1.LinearScales.Item("Scale1").Pointers.Item("Marker").Value = 0
             LabelX1.Visible = True
             LabelX2.Visible = False
             LabelX3.Visible = False
@@ -53,11 +52,9 @@ Partial Public Class Programmazione
 
             ApriPorta()
 
-            ' The string is converted to register address 1002 when this line runs. The mode is
-            ' stored there as 0, 1 or 2, matching the gauge marker value.
-            Dim startAddress As UInt16 = "1002"
-            strWriteval = CType(0, String)
-            Dim Data1 As UInt16() = {CType(strWriteval, UInt16)}
+            ' The mode is stored in register 1002 as 0, 1 or 2, matching the gauge marker value.
+            Dim startAddress As UInt16 = 1002
+            Dim Data1 As UInt16() = {0}
             Dim ByteDataValue As Byte() = DataType.Word.ToByteArray(Data1)
             ' The frame is built and written between ApriPorta and ChiudiPorta. If the write
             ' throws, the marker and labels above have already changed but the group boxes and
@@ -80,13 +77,12 @@ Partial Public Class Programmazione
         Dim Text3 As GaugeText = TryCast(GaugeControl1.GaugeItems.Item("Text3"), GaugeText)
 
 
-        Dim strWriteval As String
         Dim slaveAddress As Byte = CType(My.Settings.indirizzo, Byte)
         Dim FunctionCode As Byte = &H10
 
         If RadioButton2.Checked Then
 
-            CType(GaugeControl1.LinearScales.Item("Scale1"), GaugeScale).Pointers.Item("Marker").Value = 1
+            GaugeControl1.LinearScales.Item("Scale1").Pointers.Item("Marker").Value = 1
 
             Text2.ForeColor = Color.Red
             Text1.ForeColor = Color.Black
@@ -94,9 +90,8 @@ Partial Public Class Programmazione
 
             ApriPorta()
 
-            Dim startAddress As UInt16 = "1002"
-            strWriteval = CType(1, String)
-            Dim Data1 As UInt16() = {CType(strWriteval, UInt16)}
+            Dim startAddress As UInt16 = 1002
+            Dim Data1 As UInt16() = {1}
             Dim ByteDataValue As Byte() = DataType.Word.ToByteArray(Data1)
             Dim data() As Byte = WriteHoldingRegisters(slaveAddress, FunctionCode, startAddress, ByteDataValue)
             serialPort.Write(data, 0, data.Length)
@@ -128,13 +123,12 @@ Partial Public Class Programmazione
         Dim Text2 As GaugeText = TryCast(GaugeControl1.GaugeItems.Item("Text2"), GaugeText)
         Dim Text3 As GaugeText = TryCast(GaugeControl1.GaugeItems.Item("Text3"), GaugeText)
 
-        Dim strWriteval As String
         Dim slaveAddress As Byte = CType(My.Settings.indirizzo, Byte)
         Dim FunctionCode As Byte = &H10
 
         If RadioButton3.Checked Then
 
-            CType(GaugeControl1.LinearScales.Item("Scale1"), GaugeScale).Pointers.Item("Marker").Value = 2
+            GaugeControl1.LinearScales.Item("Scale1").Pointers.Item("Marker").Value = 2
 
             Text3.ForeColor = Color.Red
             Text1.ForeColor = Color.Black
@@ -143,9 +137,8 @@ Partial Public Class Programmazione
 
             ApriPorta()
 
-            Dim startAddress As UInt16 = "1002"
-            strWriteval = CType(2, String)
-            Dim Data1 As UInt16() = {CType(strWriteval, UInt16)}
+            Dim startAddress As UInt16 = 1002
+            Dim Data1 As UInt16() = {2}
             Dim ByteDataValue As Byte() = DataType.Word.ToByteArray(Data1)
             Dim data() As Byte = WriteHoldingRegisters(slaveAddress, FunctionCode, startAddress, ByteDataValue)
             serialPort.Write(data, 0, data.Length)
@@ -261,14 +254,13 @@ Partial Public Class Programmazione
         Dim Text2 As GaugeText = TryCast(GaugeControl1.GaugeItems.Item("Text2"), GaugeText)
         Dim Text3 As GaugeText = TryCast(GaugeControl1.GaugeItems.Item("Text3"), GaugeText)
 
-        Dim strWriteval As String
         Dim slaveAddress As Byte = CType(My.Settings.indirizzo, Byte)
         Dim FunctionCode As Byte = &H10
 
         If RadioButton1.Checked Then
 
 
-            CType(GaugeControl1.LinearScales.Item("Scale1"), GaugeScale).Pointers.Item("Marker").Value = 0
+            GaugeControl1.LinearScales.Item("Scale1").Pointers.Item("Marker").Value = 0
             LabelX1.Visible = True
             LabelX2.Visible = False
             LabelX3.Visible = False
@@ -278,9 +270,8 @@ Partial Public Class Programmazione
 
             ApriPorta()
 
-            Dim startAddress As UInt16 = "1002"
-            strWriteval = CType(0, String)
-            Dim Data1 As UInt16() = {CType(strWriteval, UInt16)}
+            Dim startAddress As UInt16 = 1002
+            Dim Data1 As UInt16() = {0}
             Dim ByteDataValue As Byte() = DataType.Word.ToByteArray(Data1)
             Dim data() As Byte = WriteHoldingRegisters(slaveAddress, FunctionCode, startAddress, ByteDataValue)
             serialPort.Write(data, 0, data.Length)
@@ -306,13 +297,12 @@ Partial Public Class Programmazione
         Dim Text3 As GaugeText = TryCast(GaugeControl1.GaugeItems.Item("Text3"), GaugeText)
 
 
-        Dim strWriteval As String
         Dim slaveAddress As Byte = CType(My.Settings.indirizzo, Byte)
         Dim FunctionCode As Byte = &H10
 
         If RadioButton2.Checked Then
 
-            CType(GaugeControl1.LinearScales.Item("Scale1"), GaugeScale).Pointers.Item("Marker").Value = 1
+            GaugeControl1.LinearScales.Item("Scale1").Pointers.Item("Marker").Value = 1
 
             Text2.ForeColor = Color.Red
             Text1.ForeColor = Color.Black
@@ -320,9 +310,8 @@ Partial Public Class Programmazione
 
             ApriPorta()
 
-            Dim startAddress As UInt16 = "1002"
-            strWriteval = CType(1, String)
-            Dim Data1 As UInt16() = {CType(strWriteval, UInt16)}
+            Dim startAddress As UInt16 = 1002
+            Dim Data1 As UInt16() = {1}
             Dim ByteDataValue As Byte() = DataType.Word.ToByteArray(Data1)
             Dim data() As Byte = WriteHoldingRegisters(slaveAddress, FunctionCode, startAddress, ByteDataValue)
             serialPort.Write(data, 0, data.Length)
@@ -358,13 +347,12 @@ Partial Public Class Programmazione
         Dim Text2 As GaugeText = TryCast(GaugeControl1.GaugeItems.Item("Text2"), GaugeText)
         Dim Text3 As GaugeText = TryCast(GaugeControl1.GaugeItems.Item("Text3"), GaugeText)
 
-        Dim strWriteval As String
         Dim slaveAddress As Byte = CType(My.Settings.indirizzo, Byte)
         Dim FunctionCode As Byte = &H10
 
         If RadioButton3.Checked Then
 
-            CType(GaugeControl1.LinearScales.Item("Scale1"), GaugeScale).Pointers.Item("Marker").Value = 2
+            GaugeControl1.LinearScales.Item("Scale1").Pointers.Item("Marker").Value = 2
 
             Text3.ForeColor = Color.Red
             Text1.ForeColor = Color.Black
@@ -373,9 +361,8 @@ Partial Public Class Programmazione
 
             ApriPorta()
 
-            Dim startAddress As UInt16 = "1002"
-            strWriteval = CType(2, String)
-            Dim Data1 As UInt16() = {CType(strWriteval, UInt16)}
+            Dim startAddress As UInt16 = 1002
+            Dim Data1 As UInt16() = {2}
             Dim ByteDataValue As Byte() = DataType.Word.ToByteArray(Data1)
             Dim data() As Byte = WriteHoldingRegisters(slaveAddress, FunctionCode, startAddress, ByteDataValue)
             serialPort.Write(data, 0, data.Length)
