@@ -21,9 +21,9 @@ Partial Public Class Form1
 
 
         Dim path As String
-        Dim documentsDir As String = My.Computer.FileSystem.SpecialDirectories.Desktop
+        Dim desktopDir As String = My.Computer.FileSystem.SpecialDirectories.Desktop
 
-        path = documentsDir & "\Miscelata.txt"
+        path = desktopDir & "\Miscelata.txt"
 
 
         'Creo il file se non esiste
@@ -87,10 +87,10 @@ Partial Public Class Form1
         Me.Hide()
 
         Dim path As String
-        Dim documentsDir As String = System.IO.Path.GetDirectoryName(Application.ExecutablePath)
+        Dim programDir As String = System.IO.Path.GetDirectoryName(Application.ExecutablePath)
         Dim NameFile As String = "ImpModBusMix.txt"
 
-        path = documentsDir & "\" & NameFile
+        path = programDir & "\" & NameFile
 
         Impianti.Show()
 

@@ -36,7 +36,7 @@ Partial Public Class Form1
     ''' </summary>
     Private Sub Form1_Shown(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.Shown
         Dim Subtotalizzato As Integer
-        Dim stardat As UShort
+        Dim startdat As UShort
 
         Me.LabelX16.Text = "Nodo Modbus: " & impostazioni.TextBoxX2.Text
 
@@ -91,21 +91,21 @@ Partial Public Class Form1
                 ' The first block starts at 9000; every later block starts one above the previous
                 ' Subtotalizzato.
                 If j = 0 Then
-                    stardat = start_data + (j * numbyte)
+                    startdat = start_data + (j * numbyte)
                 End If
 
                 If j > 0 Then
-                    stardat = Subtotalizzato + 1
+                    startdat = Subtotalizzato + 1
                 End If
 
                 loopdat = numbyte - 1
 
                 ' Math.Round uses banker's rounding, so Round(15 / 2) is 8 and Subtotalizzato is
-                ' stardat + 7. The next block then starts 8 above this one: 9000, 9008, 9016 and
+                ' startdat + 7. The next block then starts 8 above this one: 9000, 9008, 9016 and
                 ' so on.
-                Subtotalizzato = stardat + (Math.Round(loopdat / 2, 0) - 1)
+                Subtotalizzato = startdat + (Math.Round(loopdat / 2, 0) - 1)
 
-                Dim data_sent As Byte() = ReadHoldingRegisters(Indirizzo, comando, stardat, loopdat)
+                Dim data_sent As Byte() = ReadHoldingRegisters(Indirizzo, comando, startdat, loopdat)
                 txtSendMsg.Text = DisplayValue(data_sent)
                 serialPort.Write(data_sent, 0, data_sent.Length)
                 ' This is a fixed 100 ms wait. At 19200 baud, with 10 bits per byte, about 192

@@ -224,7 +224,7 @@ Public Class Instagrafici
     Private Sub Timer1_Tick(sender As Object, e As EventArgs) Handles Timer1.Tick
 
         Dim locT As String
-        Dim retichepunto As Integer
+        Dim indicePunto As Integer
         Dim valore As Double
 
         'Legge il nuovo valore
@@ -246,7 +246,7 @@ Public Class Instagrafici
         listax.Add(locT)
         listay.Add(valore)
 
-        retichepunto = seriet.Points.AddXY(TimeOfDay, valore)
+        indicePunto = seriet.Points.AddXY(TimeOfDay, valore)
 
         ' Only the newest point carries a value label. This block turns it on for point i and off
         ' for the point before it. It relies on i equalling the index of the point just added, so
@@ -260,7 +260,7 @@ Public Class Instagrafici
 
         ' #VALY{F2} is replaced by the point's Y value with two decimals. For example, 21.5 is
         ' shown as " [ 21.50 ] °C".
-        seriet.Points(retichepunto).ToolTip = " [ #VALY{F2} ] °C"
+        seriet.Points(indicePunto).ToolTip = " [ #VALY{F2} ] °C"
 
         i = i + 1
 

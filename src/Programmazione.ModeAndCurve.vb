@@ -159,8 +159,8 @@ Partial Public Class Programmazione
     Private Sub impostagrafico(c1 As Double, c2 As Double, c3 As Double, c4 As Double)
 
         ' Receives the index returned by AddXY, used to set the tooltip on the point just added.
-        Dim valy As Integer
-        Dim valy2 As Double
+        Dim indicePunto As Integer
+        Dim mandata As Double
         Dim c As Integer
         ' Clearing and re-adding leaves exactly one series, so Series(0) below is seriet and each
         ' redraw replaces the previous curve.
@@ -194,18 +194,18 @@ Partial Public Class Programmazione
         ' flow temperature is -(c × c1) + c2, held between c3 and c4. Example: c1 = 1.5, c2 = 30,
         ' c3 = 20, c4 = 60 gives 20 at c = 20 (raw 0), 45 at c = -10 and 60 at c = -20.
         For c = 20 To -20 Step -1
-            valy2 = -(c * c1) + c2
+            mandata = -(c * c1) + c2
             ' The lower limit is tested first, so if c3 is greater than c4 every value below c3
             ' ends up at c3 and only values above c3 are capped at c4.
-            If valy2 < c3 Then
-                valy2 = c3
-            ElseIf valy2 > c4 Then
-                valy2 = c4
+            If mandata < c3 Then
+                mandata = c3
+            ElseIf mandata > c4 Then
+                mandata = c4
             End If
-            valy = seriet.Points.AddXY(c, valy2)
+            indicePunto = seriet.Points.AddXY(c, mandata)
             ' #VALX and #VALY are chart keywords replaced with the point's outdoor and flow
             ' temperatures, shown to two decimals.
-            seriet.Points(valy).ToolTip = ("T. esterna: [ #VALX{F2} ] °C\nT. mandata: [ #VALY{F2} ] °C")
+            seriet.Points(indicePunto).ToolTip = ("T. esterna: [ #VALX{F2} ] °C\nT. mandata: [ #VALY{F2} ] °C")
         Next
 
 

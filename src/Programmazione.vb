@@ -77,7 +77,7 @@ Partial Public Class Programmazione
 
     End Sub
 
-    Private Sub TextBox7_Click1(sender As Object, e As EventArgs) Handles TextBox7.Click
+    Private Sub TextBox7_Click(sender As Object, e As EventArgs) Handles TextBox7.Click
         Dim Text2 As DevComponents.Instrumentation.GaugeText = TryCast(SceltaTemperatura.GaugeControl1.GaugeItems.Item("Text2"), DevComponents.Instrumentation.GaugeText)
         tempprogrammaz = 3
         SceltaTemperatura.GaugeControl1.LinearScales.Item("Scale1").MaxValue = 90
