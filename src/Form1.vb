@@ -27,7 +27,6 @@ Partial Public Class Form1
     Private Sub Tabella_Stato()
         Dim cnt As Integer
         DataGridViewX2.Rows.Clear()
-        cnt = 0
 
 
         ' Rows 0 to 16 match registers 0001 to 0017 shown in column 0.
@@ -80,7 +79,6 @@ Partial Public Class Form1
     Private Sub Tabella_Parametri()
         Dim cnt As Integer
         DataGridViewX1.Rows.Clear()
-        cnt = 0
 
         For cnt = 0 To 10
             Dim dr As New DataGridViewRow()
@@ -108,7 +106,6 @@ Partial Public Class Form1
     Private Sub Tabella_Fabbrica()
         Dim cnt As Integer
         DataGridViewX3.Rows.Clear()
-        cnt = 0
         For cnt = 0 To 5
             Dim dr As New DataGridViewRow()
             DataGridViewX3.Rows.Add(dr)
@@ -127,7 +124,6 @@ Partial Public Class Form1
         Dim cnt As Integer
 
         DataGridViewX4.Rows.Clear()
-        cnt = 0
 
         For cnt = 0 To 4
 
@@ -303,7 +299,6 @@ Partial Public Class Form1
 
         Else
 
-            LabelItem1.Text = ""
             LabelItem1.Text = "Errore di COMUNICAZIONE"
             Timer1.Enabled = False
             MsgBox("Device not found", MsgBoxStyle.Critical, "Comication Error")
